@@ -1,0 +1,57 @@
+Partial Class FrmGame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonNetwork As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonReady8 As System.Windows.Forms.Button
+    Friend WithEvents ButtonReady7 As System.Windows.Forms.Button
+    Friend WithEvents ButtonReady6 As System.Windows.Forms.Button
+    Friend WithEvents ButtonReady5 As System.Windows.Forms.Button
+    Friend WithEvents ButtonReady4 As System.Windows.Forms.Button
+    Friend WithEvents ButtonReady3 As System.Windows.Forms.Button
+    Friend WithEvents ButtonReady2 As System.Windows.Forms.Button
+    Friend WithEvents ButtonReady1 As System.Windows.Forms.Button
+    Friend WithEvents LabelScore7 As System.Windows.Forms.Label
+    Friend WithEvents LabelPlayer7 As System.Windows.Forms.Label
+    Friend WithEvents LabelScore6 As System.Windows.Forms.Label
+    Friend WithEvents LabelPlayer6 As System.Windows.Forms.Label
+    Friend WithEvents LabelScore5 As System.Windows.Forms.Label
+    Friend WithEvents LabelPlayer5 As System.Windows.Forms.Label
+    Friend WithEvents LabelScore4 As System.Windows.Forms.Label
+    Friend WithEvents LabelPlayer4 As System.Windows.Forms.Label
+    Friend WithEvents LabelScore3 As System.Windows.Forms.Label
+    Friend WithEvents LabelPlayer3 As System.Windows.Forms.Label
+    Friend WithEvents LabelScore2 As System.Windows.Forms.Label
+    Friend WithEvents LabelPlayer2 As System.Windows.Forms.Label
+    Friend WithEvents LabelScore1 As System.Windows.Forms.Label
+    Friend WithEvents LabelPlayer1 As System.Windows.Forms.Label
+    Friend WithEvents LabelScore0 As System.Windows.Forms.Label
+    Friend WithEvents LabelPlayer0 As System.Windows.Forms.Label
+    Friend WithEvents LabelRound As System.Windows.Forms.Label
+    Friend WithEvents ButtonSend As System.Windows.Forms.Button
+    Friend WithEvents TextBoxChatSend As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBoxChatMessages As System.Windows.Forms.TextBox
+    Friend WithEvents LabelGameTime As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents LabelStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents LabelIP As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents TimerGame As System.Windows.Forms.Timer
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents LabelTileTotal As System.Windows.Forms.Label
+    Friend WithEvents ButtonDie2 As System.Windows.Forms.Button
+    Friend WithEvents ButtonDie1 As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Button400 As System.Windows.Forms.Button
+    Friend WithEvents Button301 As System.Windows.Forms.Button
+    Friend WithEvents Button311 As System.Windows.Forms.Button
+    Friend WithEvents Button300 As System.Windows.Forms.Button
+    Friend WithEvents Button310 As System.Windows.Forms.Button
+    Friend WithEvents Button202 As System.Windows.Forms.Button
+    Friend WithEvents Button212 As System.Windows.Forms.Button
+End Class
