@@ -12,7 +12,7 @@ Public Class DlgQuickHelp
     Private Sub DlgQuickHelp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.pyramid
         Me.BackgroundImage = System.Drawing.Image.FromFile( _
-                My.Application.Info.DirectoryPath & "\gouldcomputing.jpg")
+                My.Application.Info.DirectoryPath & "/gouldcomputing.jpg")
         Dim sr As IO.StreamReader
         Dim sline As String
         Try

@@ -62,7 +62,7 @@ Partial Public Class FrmGame
         Me.Icon = My.Resources.pyramid
 
         'Set BackGround image
-        BackgroundImage = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\background2.jpg")
+        BackgroundImage = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/background2.jpg")
 
         ' Major, Minor and Build are joined with no separator after Minor. Version 2.1.5 shows as
         ' "2.15".

@@ -55,7 +55,7 @@ Public Class frmJoin
 
         'Set up the icon.
         Me.Icon = My.Resources.dralelix
-        Me.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\" & "dralelix.jpg")
+        Me.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/" & "dralelix.jpg")
         txtUser.Text = My.Settings.NetworkUserName
         If txtUser.Text = Nothing Or txtUser.Text = "" Then
             txtUser.Text = System.Windows.Forms.SystemInformation.UserName

@@ -13,7 +13,7 @@ Public Class frmOnlineHS
         Me.Icon = My.Resources.dralelix
         Me.ButtonGamePage.Text = "Launch " & My.Application.Info.Title & " website"
 
-        Me.BackgroundImage = Bitmap.FromFile(My.Application.Info.DirectoryPath & "\dralelix.jpg")
+        Me.BackgroundImage = Bitmap.FromFile(My.Application.Info.DirectoryPath & "/dralelix.jpg")
     End Sub
 
     Public Sub CheckOnlineHighScores(ByVal Name As String, ByVal Score As Int32, ByVal GameTime As Int32, ByVal GameMode As String, ByVal GameType As String, Optional ByVal PlaySounds As Boolean = False, Optional ByVal OKtoSubmit As Boolean = False)

@@ -27,7 +27,7 @@ Public Class frmStartup
         Me.Icon = My.Resources.pyramid 'load up app icon for our window
         ' Image.FromFile throws if background2.jpg is missing and keeps the file open while the
         ' image is in use.
-        Me.BackgroundImage = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\background2.jpg")
+        Me.BackgroundImage = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/background2.jpg")
         Dim A32 As mReg.ModReg 'used to encode and decode the install date
         ' The upgrade runs before LoadSettings so the controls are filled from the migrated
         ' values.
