@@ -12,7 +12,7 @@ Partial Public Class FrmGame
                 ' The host's button never toggles back. It turns to "Y" only once every other slot
                 ' up to NumPlayers shows "Y", and then the game information goes out to everyone.
                 Case 0
-                    If CType(sender, Button).ToString = ButtonReady1.ToString Then
+                    If sender Is ButtonReady1 Then
                         If EveryoneIsReady() Then
                             If SoundOn Then
                                 My.Computer.Audio.Stop()
@@ -27,7 +27,7 @@ Partial Public Class FrmGame
                         End If
                     End If
                 Case 1
-                    If CType(sender, Button).ToString = ButtonReady2.ToString Then
+                    If sender Is ButtonReady2 Then
                         If ButtonReady2.Text = "N" Then
                             If SoundOn Then
                                 My.Computer.Audio.Stop()
@@ -48,7 +48,7 @@ Partial Public Class FrmGame
                         End If
                     End If
                 Case 2
-                    If CType(sender, Button).ToString = ButtonReady3.ToString Then
+                    If sender Is ButtonReady3 Then
                         If ButtonReady3.Text = "N" Then
                             If SoundOn Then
                                 My.Computer.Audio.Stop()
@@ -66,7 +66,7 @@ Partial Public Class FrmGame
                         End If
                     End If
                 Case 3
-                    If CType(sender, Button).ToString = ButtonReady4.ToString Then
+                    If sender Is ButtonReady4 Then
                         If ButtonReady4.Text = "N" Then
                             If SoundOn Then
                                 My.Computer.Audio.Stop()
@@ -84,7 +84,7 @@ Partial Public Class FrmGame
                         End If
                     End If
                 Case 4
-                    If CType(sender, Button).ToString = ButtonReady5.ToString Then
+                    If sender Is ButtonReady5 Then
                         If ButtonReady5.Text = "N" Then
                             If SoundOn Then
                                 My.Computer.Audio.Stop()
@@ -102,7 +102,7 @@ Partial Public Class FrmGame
                         End If
                     End If
                 Case 5
-                    If CType(sender, Button).ToString = ButtonReady6.ToString Then
+                    If sender Is ButtonReady6 Then
                         If ButtonReady6.Text = "N" Then
                             If SoundOn Then
                                 My.Computer.Audio.Stop()
@@ -120,7 +120,7 @@ Partial Public Class FrmGame
                         End If
                     End If
                 Case 6
-                    If CType(sender, Button).ToString = ButtonReady7.ToString Then
+                    If sender Is ButtonReady7 Then
                         If ButtonReady7.Text = "N" Then
                             If SoundOn Then
                                 My.Computer.Audio.Stop()
@@ -138,7 +138,7 @@ Partial Public Class FrmGame
                         End If
                     End If
                 Case 7
-                    If CType(sender, Button).ToString = ButtonReady8.ToString Then
+                    If sender Is ButtonReady8 Then
                         If ButtonReady8.Text = "N" Then
                             If SoundOn Then
                                 My.Computer.Audio.Stop()

@@ -8,44 +8,43 @@ Partial Public Class FrmGame
       LabelPlayer7.MouseHover, LabelScore0.MouseHover, LabelScore1.MouseHover, LabelScore2.MouseHover, _
       LabelScore3.MouseHover, LabelScore4.MouseHover, LabelScore5.MouseHover, LabelScore6.MouseHover, LabelScore7.MouseHover
 
-        ' Label.ToString returns the type name followed by the label's Text, so labels are told
-        ' apart by their current text, and the first branch whose text matches wins.
-        Dim Which As String = CType(sender, System.Windows.Forms.Label).ToString
+        ' Labels are told apart by the control itself, not by their text.
+        Dim Which As Object = sender
 
-        If Which = LabelPlayer0.ToString Then
+        If Which Is LabelPlayer0 Then
             ' Player must hold an entry at every index whose label can be hovered, or this line
             ' throws.
             LabelStatus.Text = Player(0).Name & ": " & LabelPlayer0.Tag
-        ElseIf Which = LabelPlayer1.ToString Then
+        ElseIf Which Is LabelPlayer1 Then
             LabelStatus.Text = Player(1).Name & ": " & LabelPlayer1.Tag
-        ElseIf Which = LabelPlayer2.ToString Then
+        ElseIf Which Is LabelPlayer2 Then
             LabelStatus.Text = Player(2).Name & ": " & LabelPlayer2.Tag
-        ElseIf Which = LabelPlayer3.ToString Then
+        ElseIf Which Is LabelPlayer3 Then
             LabelStatus.Text = Player(3).Name & ": " & LabelPlayer3.Tag
-        ElseIf Which = LabelPlayer4.ToString Then
+        ElseIf Which Is LabelPlayer4 Then
             LabelStatus.Text = Player(4).Name & ": " & LabelPlayer4.Tag
-        ElseIf Which = LabelPlayer5.ToString Then
+        ElseIf Which Is LabelPlayer5 Then
             LabelStatus.Text = Player(5).Name & ": " & LabelPlayer5.Tag
-        ElseIf Which = LabelPlayer6.ToString Then
+        ElseIf Which Is LabelPlayer6 Then
             LabelStatus.Text = Player(6).Name & ": " & LabelPlayer6.Tag
-        ElseIf Which = LabelPlayer7.ToString Then
+        ElseIf Which Is LabelPlayer7 Then
             LabelStatus.Text = Player(7).Name & ": " & LabelPlayer7.Tag
 
-        ElseIf Which = LabelScore0.ToString Then
+        ElseIf Which Is LabelScore0 Then
             LabelStatus.Text = Player(0).Name & ": " & LabelPlayer0.Tag
-        ElseIf Which = LabelScore1.ToString Then
+        ElseIf Which Is LabelScore1 Then
             LabelStatus.Text = Player(1).Name & ": " & LabelPlayer1.Tag
-        ElseIf Which = LabelScore2.ToString Then
+        ElseIf Which Is LabelScore2 Then
             LabelStatus.Text = Player(2).Name & ": " & LabelPlayer2.Tag
-        ElseIf Which = LabelScore3.ToString Then
+        ElseIf Which Is LabelScore3 Then
             LabelStatus.Text = Player(3).Name & ": " & LabelPlayer3.Tag
-        ElseIf Which = LabelScore4.ToString Then
+        ElseIf Which Is LabelScore4 Then
             LabelStatus.Text = Player(4).Name & ": " & LabelPlayer4.Tag
-        ElseIf Which = LabelScore5.ToString Then
+        ElseIf Which Is LabelScore5 Then
             LabelStatus.Text = Player(5).Name & ": " & LabelPlayer5.Tag
-        ElseIf Which = LabelScore6.ToString Then
+        ElseIf Which Is LabelScore6 Then
             LabelStatus.Text = Player(6).Name & ": " & LabelPlayer6.Tag
-        ElseIf Which = LabelScore7.ToString Then
+        ElseIf Which Is LabelScore7 Then
             LabelStatus.Text = Player(7).Name & ": " & LabelPlayer7.Tag
         End If
 

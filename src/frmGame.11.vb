@@ -73,8 +73,8 @@ Partial Public Class FrmGame
         ' iii and value1 hold the two single dice, used as fallback divisors.
         iii = ButtonDie1.Text
         value1 = ButtonDie2.Text
-        ' Three or more tiles are needed for three distinct draws. Each inner loop redraws only
-        ' until its index differs from the one drawn just before it.
+        ' Three or more tiles are needed for three distinct draws. Each inner loop redraws until
+        ' its index differs from every one drawn before it.
         If found > 2 Then
 
             value2 = 0
@@ -88,7 +88,7 @@ Partial Public Class FrmGame
                     Tags(1) = GetRandomNumber(0, found - 1, False)
                     Do
                         Tags(2) = GetRandomNumber(0, found - 1, False)
-                    Loop While Tags(2) = Tags(1)
+                    Loop While Tags(2) = Tags(1) Or Tags(2) = Tags(0)
                 Loop While Tags(1) = Tags(0)
                 value3 = value3 + 1
                 value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1))) + TileValueByTag(TilesRemaining(Tags(2)))
@@ -106,7 +106,7 @@ Partial Public Class FrmGame
                         Tags(1) = GetRandomNumber(0, found - 1, False)
                         Do
                             Tags(2) = GetRandomNumber(0, found - 1, False)
-                        Loop While Tags(2) = Tags(1)
+                        Loop While Tags(2) = Tags(1) Or Tags(2) = Tags(0)
                     Loop While Tags(1) = Tags(0)
                     value3 = value3 + 1
                     value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1))) + TileValueByTag(TilesRemaining(Tags(2)))
@@ -143,7 +143,7 @@ Partial Public Class FrmGame
                         Tags(1) = GetRandomNumber(0, found - 1, False)
                         Do
                             Tags(2) = GetRandomNumber(0, found - 1, False)
-                        Loop While Tags(2) = Tags(1)
+                        Loop While Tags(2) = Tags(1) Or Tags(2) = Tags(0)
                     Loop While Tags(1) = Tags(0)
                     value3 = value3 + 1
                     value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1))) + TileValueByTag(TilesRemaining(Tags(2)))
@@ -164,7 +164,7 @@ Partial Public Class FrmGame
                         Tags(1) = GetRandomNumber(0, found - 1, False)
                         Do
                             Tags(2) = GetRandomNumber(0, found - 1, False)
-                        Loop While Tags(2) = Tags(1)
+                        Loop While Tags(2) = Tags(1) Or Tags(2) = Tags(0)
                     Loop While Tags(1) = Tags(0)
                     value3 = value3 + 1
                     value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1))) + TileValueByTag(TilesRemaining(Tags(2)))
@@ -184,7 +184,7 @@ Partial Public Class FrmGame
                             Tags(1) = GetRandomNumber(0, found - 1, False)
                             Do
                                 Tags(2) = GetRandomNumber(0, found - 1, False)
-                            Loop While Tags(2) = Tags(1)
+                            Loop While Tags(2) = Tags(1) Or Tags(2) = Tags(0)
                         Loop While Tags(1) = Tags(0)
                         value3 = value3 + 1
                         value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1))) + TileValueByTag(TilesRemaining(Tags(2)))
