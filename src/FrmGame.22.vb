@@ -23,8 +23,8 @@ Partial Public Class FrmGame
                             NewRoll = True
                         End If
                         NumRolls = CInt(Mid(Msg, 3, 2))
-                        ButtonDie1.Text = Mid(Msg, 5, 1)
-                        ButtonDie2.Text = Mid(Msg, 6, 1)
+                        ButtonDie1.Text = Trim(Mid(Msg, 5, 1))
+                        ButtonDie2.Text = Trim(Mid(Msg, 6, 1))
                         Dice = CInt(Mid(Msg, 7, 3))
                         ApplyScores(Mid(Msg, 10, Dice))
                         SyncGameBoard(Mid(Msg, 10 + Dice))
@@ -65,8 +65,8 @@ Partial Public Class FrmGame
                     Else
                         NetMess = NetMess & NumRolls
                     End If
-                    NetMess = NetMess & ButtonDie1.Text
-                    NetMess = NetMess & ButtonDie2.Text
+                    NetMess = NetMess & Strings.Left(ButtonDie1.Text & " ", 1)
+                    NetMess = NetMess & Strings.Left(ButtonDie2.Text & " ", 1)
                     If Length < 10 Then
                         NetMess = NetMess & "00" & Length
                     ElseIf Length < 100 Then
@@ -131,8 +131,8 @@ Partial Public Class FrmGame
                             Else
                                 NetMess = NetMess & NumRolls
                             End If
-                            NetMess = NetMess & ButtonDie1.Text
-                            NetMess = NetMess & ButtonDie2.Text
+                            NetMess = NetMess & Strings.Left(ButtonDie1.Text & " ", 1)
+                            NetMess = NetMess & Strings.Left(ButtonDie2.Text & " ", 1)
                             If Length < 10 Then
                                 NetMess = NetMess & "00" & Length
                             ElseIf Length < 100 Then

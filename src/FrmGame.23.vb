@@ -267,23 +267,22 @@ Partial Public Class FrmGame
                 End If
         End Select
 
-        ' AlternateHSB only chooses which form shows the scores. Both branches follow the same
-        ' steps.
+        ' Both branches show the scores on frmOnlineHS and follow the same steps.
         If AlternateHSB = True Then
-            frmOnlineHSMP.Show()
+            frmOnlineHS.Show()
             ' A running network game skips the public address check and goes straight to the score
             ' lookup.
             If NetworkGameActive = True Then
-                frmOnlineHSMP.SetupHighScoreForm(True)
-                frmOnlineHSMP.CheckOnlineHighScores(Player(pID).Name, Player(pID).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
+                frmOnlineHS.SetupHighScoreForm(True)
+                frmOnlineHS.CheckOnlineHighScores(Player(pID).Name, Player(pID).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
             Else
                 ' Outside a network game, an empty public address closes the form just shown
                 ' without any score lookup.
                 If frmStartup.GetPublicIPAddress <> "" Then
-                    frmOnlineHSMP.SetupHighScoreForm(True)
-                    frmOnlineHSMP.CheckOnlineHighScores(Player(pID).Name, Player(pID).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
+                    frmOnlineHS.SetupHighScoreForm(True)
+                    frmOnlineHS.CheckOnlineHighScores(Player(pID).Name, Player(pID).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
                 Else
-                    frmOnlineHSMP.Close()
+                    frmOnlineHS.Close()
                 End If
             End If
         Else

@@ -2750,7 +2750,7 @@ Partial Class FrmGame
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.AutoSize = True
         Me.BackColor = System.Drawing.Color.Gainsboro
-        Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Tile
         Me.ClientSize = New System.Drawing.Size(448, 432)
         Me.Controls.Add(Me.ButtonSound)
         Me.Controls.Add(Me.Button400)

@@ -63,6 +63,7 @@ Public Class frmJoin
         End If
         'Find available hosts.
         objGameClient.EnumHosts()
+        tmrUpdateConnections.Enabled = True
     End Sub
 
     Private Structure stSessionInfo

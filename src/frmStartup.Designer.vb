@@ -599,7 +599,7 @@ Partial Class frmStartup
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.Gainsboro
-        Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Tile
         Me.ClientSize = New System.Drawing.Size(430, 312)
         Me.Controls.Add(Me.ButtonSound)
         Me.Controls.Add(Me.ButtonStartMulti)

@@ -1,0 +1,227 @@
+Imports System.Linq
+Imports System.Net
+Imports Pyramid
+
+''' <summary>
+''' Network play on loopback (issue 4): the two network classes over the DirectPlay stand-in, then a
+''' game between two FrmGame boards from the lobby to the first turn.
+''' </summary>
+Public Class NetworkTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Property Settings() As Pyramid.My.MySettings
+        Get
+            Return Pyramid.My.MySettings.Default
+        End Get
+    End Property
+
+    Private ReadOnly OldSettings() As Object = {Settings.SessionName, Settings.NetworkPlayers, Settings.NetworkUserName, Settings.SoundOn}
+    Private ReadOnly Sides As New List(Of Side)
+
+    ''' <summary>
+    ''' One peer and what its events told.
+    ''' </summary>
+    Private Class Side
+        Public ReadOnly Game As New clsNetworkGameFramework
+        Public ReadOnly Got As New List(Of String)
+        Public ReadOnly Joined As New List(Of String)
+        Public Ended As Integer
+
+        Public Sub New()
+            Game.ChooseServiceProvider()
+            AddHandler Game.MessageArrived, Sub(pID, code, text) Got.Add(pID & " " & code & " " & text)
+            AddHandler Game.NewPlayer, Sub(name, id) Joined.Add(name & " " & id)
+            AddHandler Game.SessionTerminated, Sub(msg) Ended += 1
+        End Sub
+    End Class
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each s As Side In Sides
+            s.Game.CloseConnection()
+        Next
+        Pump(300)
+        Settings.SessionName = CStr(OldSettings(0))
+        Settings.NetworkPlayers = CInt(OldSettings(1))
+        Settings.NetworkUserName = CStr(OldSettings(2))
+        Settings.SoundOn = CBool(OldSettings(3))
+    End Sub
+
+    ''' <summary>
+    ''' Runs the message loop until done() holds; False after 10 seconds.
+    ''' </summary>
+    Private Shared Function WaitFor(ByVal done As Func(Of Boolean)) As Boolean
+        Dim until As Date = Date.Now.AddSeconds(10)
+        Do Until done()
+            If Date.Now > until Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Runs the message loop for ms milliseconds, so that anything still on its way arrives.
+    ''' </summary>
+    Private Shared Sub Pump(ByVal ms As Integer)
+        Dim until As Date = Date.Now.AddMilliseconds(ms)
+        WaitFor(Function() Date.Now > until)
+    End Sub
+
+    Private Function Hosting(ByVal name As String, ByVal players As Integer) As Side
+        Settings.SessionName = "NetTest"
+        Settings.NetworkPlayers = players
+        Settings.NetworkUserName = name
+        Dim host As New Side
+        Sides.Add(host)
+        Assert.True(host.Game.CreateSession())
+        Return host
+    End Function
+
+    ''' <summary>
+    ''' Finds host's session as frmJoin does and joins it as name.
+    ''' </summary>
+    Private Function Joining(ByVal host As Side, ByVal name As String) As Side
+        Dim joiner As New Side
+        Sides.Add(joiner)
+        Dim session As Microsoft.DirectX.DirectPlay.ApplicationDescription = Nothing
+        Dim at As Microsoft.DirectX.DirectPlay.Address = Nothing
+        Dim result As Integer = -1
+        AddHandler joiner.Game.EnumHost, Sub(desc, hostAddress, device)
+                                             If desc.GuidInstance = host.Game.DPPeer.ApplicationDescription.GuidInstance Then session = desc : at = hostAddress
+                                         End Sub
+        AddHandler joiner.Game.ConnectionResult, Sub(ok, code) result = code
+        joiner.Game.EnumHosts()
+        Assert.True(WaitFor(Function() at IsNot Nothing))
+        joiner.Game.EnumHostsCancel()
+        Assert.Equal("NetTest", session.SessionName)
+        joiner.Game.SetUserInfo(name)
+        joiner.Game.Connect(session, at, Nothing)
+        Assert.True(WaitFor(Function() result <> -1))
+        Assert.Equal(0, result)
+        Return joiner
+    End Function
+
+    <Fact>
+    Public Sub HostSessionIsFoundAndJoined()
+        Dim host As Side = Hosting("Hosty", 3)
+        Dim thread As Integer = -1
+        AddHandler host.Game.NewPlayer, Sub(name, id) thread = Threading.Thread.CurrentThread.ManagedThreadId
+        Dim joey As Side = Joining(host, "Joey")
+        Assert.True(WaitFor(Function() host.Joined.Count = 1))
+        Assert.Equal("Joey " & joey.Game.PlayerID, host.Joined(0))
+        Assert.Equal(Threading.Thread.CurrentThread.ManagedThreadId, thread)
+        Assert.Equal(2, host.Game.PlayerCount)
+    End Sub
+
+    <Fact>
+    Public Sub ChatAndCodedMessagesReachTheOtherSideOnly()
+        Dim host As Side = Hosting("Hosty", 2)
+        Dim joey As Side = Joining(host, "Joey")
+        joey.Game.SendMessage("hello")
+        host.Game.SendMessage(985, "2")
+        host.Game.SendMessage(999, 0, "Welcome Joey")
+        Assert.True(WaitFor(Function() host.Got.Count = 1 And joey.Got.Count = 2))
+        Pump(300)
+        Assert.Equal({joey.Game.PlayerID & " 0 hello"}, host.Got)
+        Assert.Equal({host.Game.PlayerID & " 985 2", "999 0 Welcome Joey"}, joey.Got)
+    End Sub
+
+    <Fact>
+    Public Sub TargetedMessageReachesOnlyItsTarget()
+        Dim host As Side = Hosting("Hosty", 3)
+        Dim ann As Side = Joining(host, "Ann")
+        Dim bob As Side = Joining(host, "Bob")
+        host.Game.SendMessage(bob.Game.PlayerID, 999, 983, "board")
+        ann.Game.SendMessage(host.Game.PlayerID, ann.Game.PlayerID, 0, "Please start a new game")
+        Assert.True(WaitFor(Function() bob.Got.Count = 1 And host.Got.Count = 1))
+        Pump(300)
+        Assert.Equal({"999 983 board"}, bob.Got)
+        Assert.Equal({ann.Game.PlayerID & " 0 Please start a new game"}, host.Got)
+        Assert.Empty(ann.Got)
+    End Sub
+
+    <Fact>
+    Public Sub HostClosingEndsTheSessionOnTheClient()
+        Dim host As Side = Hosting("Hosty", 2)
+        Dim joey As Side = Joining(host, "Joey")
+        host.Game.CloseConnection()
+        Assert.True(WaitFor(Function() joey.Ended = 1))
+        Pump(300)
+        Assert.Equal(0, host.Ended)
+        Assert.Equal(0, joey.Game.PlayerCount)
+    End Sub
+
+    ''' <summary>
+    ''' As two copies play: the client's Join dialog opens before the host starts, lists the
+    ''' session, joins; both get ready, the host starts and both show the first turn. Then the
+    ''' client asks for the game information before anyone rolled, as it does every 20 s while
+    ''' waiting, and takes the host's answer.
+    ''' </summary>
+    <Fact>
+    Public Sub TwoBoardsPlayFromLobbyToFirstTurn()
+        Dim owner As New Form
+        Dim host As New FrmGame, client As New FrmGame
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
+        Dim deadline As Date = Date.Now.AddSeconds(20)
+        Dim clicked As Boolean = False
+        Dim driver As New Timer With {.Interval = 100}
+        AddHandler driver.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        Dim join As frmJoin = TryCast(f, frmJoin)
+                                        If Date.Now > deadline And f IsNot host And f IsNot client And f IsNot owner Then
+                                            f.Close()
+                                        ElseIf join IsNot Nothing And Not host.NetworkGameActive Then
+                                            host.HostNetworkGame(False, "HOSTPC", IPAddress.Parse("10.0.0.1"), IPAddress.Parse("198.51.100.7"))
+                                        ElseIf join IsNot Nothing AndAlso join.lstSession.Items.Count > 0 And Not clicked Then
+                                            clicked = True
+                                            join.txtUser.Text = "Joey"
+                                            join.lstSession.SelectedIndex = 0
+                                            join.btnJoin.PerformClick()
+                                        End If
+                                    Next
+                                End Sub
+        Settings.SessionName = "NetTest"
+        Settings.NetworkPlayers = 2
+        Settings.NetworkUserName = "Hosty"
+        Settings.SoundOn = False
+        AddHandler Application.ThreadException, onError
+        Try
+            host.Show(owner)
+            client.Show(owner)
+            driver.Start()
+            client.JoinNetworkGame("JOINPC", IPAddress.Parse("10.0.0.2"), IPAddress.Parse("198.51.100.7"))
+            driver.Stop()
+            Assert.True(client.NetworkGameActive)
+            Assert.True(WaitFor(Function() client.LabelPlayer0.Text = "Hosty" And client.LabelPlayer1.Text = "Joey" And host.LabelPlayer1.Text = "Joey"))
+
+            client.ButtonReady2.PerformClick()
+            Assert.True(WaitFor(Function() host.ButtonReady2.Text = "Y"))
+            host.ButtonReady1.PerformClick()
+            Assert.True(WaitFor(Function() host.Button1.Enabled))
+            host.Button1.PerformClick()
+            Assert.True(WaitFor(Function() client.LabelRound.Text = "Round 1 - " & host.Player(host.Turn).Name & "'s Turn"))
+            Assert.Equal(host.Turn, client.Turn)
+            Assert.Equal(If(host.Turn = 1, "Start Turn", "Waiting"), client.Button1.Text)
+
+            client.GameState = FrmGame.Waiting
+            client.ButtonDie1.Text = "?"
+            client.MyNetworkGame.SendMessage(946, "Need Info")
+            Assert.True(WaitFor(Function() client.ButtonDie1.Text <> "?"))
+            Assert.Equal("", client.ButtonDie1.Text)
+            Assert.Empty(errors)
+        Finally
+            driver.Dispose()
+            RemoveHandler Application.ThreadException, onError
+            For Each board As FrmGame In {host, client}
+                board.NetworkGameActive = False
+                If board.MyNetworkGame IsNot Nothing Then board.MyNetworkGame.CloseConnection()
+            Next
+            Pump(300)
+            host.Dispose()
+            client.Dispose()
+            owner.Dispose()
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,73 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net
+Imports System.Reflection
+
+''' <summary>
+''' The online score jobs against the score server stand-in (stubs/ScoreServer), started for each
+''' test from a fresh folder so that it holds no scores, and reached as the start command reaches
+''' it: as the program's web proxy.
+''' </summary>
+Public Class OnlineScoreTests
+    Implements IDisposable
+
+    Private ReadOnly Server As Process
+    Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "scores-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly OldProxy As IWebProxy = WebRequest.DefaultWebProxy
+
+    Public Sub New()
+        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        Directory.CreateDirectory(Dir)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ScoreServer.exe"), Path.Combine(Dir, "ScoreServer.exe"))
+        Server = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Dir, "ScoreServer.exe") & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        ' Its first line says it is listening.
+        Assert.True(Server.StandardOutput.ReadLineAsync().Wait(20000), "score server did not start")
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & port)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WebRequest.DefaultWebProxy = OldProxy
+        Server.Kill()
+        Server.WaitForExit(5000)
+        Directory.Delete(Dir, True)
+    End Sub
+
+    ' As FrmGame.OnlineScores calls it at the end of a solo game won by the user.
+    Private Shared Function CheckScore(ByVal score As Integer) As Pyramid.frmOnlineHS
+        Dim form As New Pyramid.frmOnlineHS
+        form.SetupHighScoreForm(True)
+        form.CheckOnlineHighScores("Ann Lee", score, 300, "Norm", "Solo", False, True)
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub PublicAddressParses()
+        Assert.Equal(IPAddress.Loopback, IPAddress.Parse(New Pyramid.frmStartup().GetPublicIPAddress()))
+    End Sub
+
+    <Fact>
+    Public Sub LowScoreIsTooLow()
+        Dim form As Pyramid.frmOnlineHS = CheckScore(100)
+        Assert.Equal("Too Low! Try Again!", form.LabelOnlineScoreInfo.Text)
+        Assert.False(form.ButtonSubmit.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub EligibleScoreOfUnregisteredCopyOffersRegistration()
+        Dim form As Pyramid.frmOnlineHS = CheckScore(101)
+        Assert.Equal("You made a high score! Only Registered Users can submit scores >>", form.LabelOnlineScoreInfo.Text)
+        Assert.Equal("Register Now!", form.ButtonSubmit.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SubmittedScoreIsPlaced()
+        Dim form As Pyramid.frmOnlineHS = CheckScore(150)
+        ' Only a registered copy gets this button; the copy under test cannot register.
+        form.ButtonSubmit.Text = "Submit Highscore!"
+        GetType(Pyramid.frmOnlineHS).GetMethod("ButtonSubmit_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form.ButtonSubmit, EventArgs.Empty})
+        Assert.Equal("Submission Successful! You placed 1 of 1 on the All Time scoreboard!", form.LabelOnlineScoreInfo.Text)
+    End Sub
+End Class
