@@ -15,6 +15,8 @@ Public Class NetworkTests
         End Get
     End Property
 
+    ' Each test's own session, told apart from any other on this machine.
+    Private ReadOnly Session As String = "NetTest " & Guid.NewGuid().ToString("N").Substring(0, 8)
     Private ReadOnly OldSettings() As Object = {Settings.SessionName, Settings.NetworkPlayers, Settings.NetworkUserName, Settings.SoundOn}
     Private ReadOnly Sides As New List(Of Side)
 
@@ -68,7 +70,7 @@ Public Class NetworkTests
     End Sub
 
     Private Function Hosting(ByVal name As String, ByVal players As Integer) As Side
-        Settings.SessionName = "NetTest"
+        Settings.SessionName = Session
         Settings.NetworkPlayers = players
         Settings.NetworkUserName = name
         Dim host As New Side
@@ -83,19 +85,19 @@ Public Class NetworkTests
     Private Function Joining(ByVal host As Side, ByVal name As String) As Side
         Dim joiner As New Side
         Sides.Add(joiner)
-        Dim session As Microsoft.DirectX.DirectPlay.ApplicationDescription = Nothing
+        Dim found As Microsoft.DirectX.DirectPlay.ApplicationDescription = Nothing
         Dim at As Microsoft.DirectX.DirectPlay.Address = Nothing
         Dim result As Integer = -1
         AddHandler joiner.Game.EnumHost, Sub(desc, hostAddress, device)
-                                             If desc.GuidInstance = host.Game.DPPeer.ApplicationDescription.GuidInstance Then session = desc : at = hostAddress
+                                             If desc.GuidInstance = host.Game.DPPeer.ApplicationDescription.GuidInstance Then found = desc : at = hostAddress
                                          End Sub
         AddHandler joiner.Game.ConnectionResult, Sub(ok, code) result = code
         joiner.Game.EnumHosts()
         Assert.True(WaitFor(Function() at IsNot Nothing))
         joiner.Game.EnumHostsCancel()
-        Assert.Equal("NetTest", session.SessionName)
+        Assert.Equal(Session, found.SessionName)
         joiner.Game.SetUserInfo(name)
-        joiner.Game.Connect(session, at, Nothing)
+        joiner.Game.Connect(found, at, Nothing)
         Assert.True(WaitFor(Function() result <> -1))
         Assert.Equal(0, result)
         Return joiner
@@ -155,7 +157,8 @@ Public Class NetworkTests
     ''' As two copies play: the client's Join dialog opens before the host starts, lists the
     ''' session, joins; both get ready, the host starts and both show the first turn. Then the
     ''' client asks for the game information before anyone rolled, as it does every 20 s while
-    ''' waiting, and takes the host's answer.
+    ''' waiting, and takes the host's answer. Any other window (a message box) is closed once the
+    ''' join is over or 20 s have passed.
     ''' </summary>
     <Fact>
     Public Sub TwoBoardsPlayFromLobbyToFirstTurn()
@@ -173,15 +176,20 @@ Public Class NetworkTests
                                             f.Close()
                                         ElseIf join IsNot Nothing And Not host.NetworkGameActive Then
                                             host.HostNetworkGame(False, "HOSTPC", IPAddress.Parse("10.0.0.1"), IPAddress.Parse("198.51.100.7"))
-                                        ElseIf join IsNot Nothing AndAlso join.lstSession.Items.Count > 0 And Not clicked Then
-                                            clicked = True
-                                            join.txtUser.Text = "Joey"
-                                            join.lstSession.SelectedIndex = 0
-                                            join.btnJoin.PerformClick()
+                                        ElseIf join IsNot Nothing And Not clicked Then
+                                            For i As Integer = 0 To join.lstSession.Items.Count - 1
+                                                If join.lstSession.Items(i).ToString() = Session & " (Players: 1/2)" Then
+                                                    clicked = True
+                                                    join.txtUser.Text = "Joey"
+                                                    join.lstSession.SelectedIndex = i
+                                                    join.btnJoin.PerformClick()
+                                                    Exit For
+                                                End If
+                                            Next
                                         End If
                                     Next
                                 End Sub
-        Settings.SessionName = "NetTest"
+        Settings.SessionName = Session
         Settings.NetworkPlayers = 2
         Settings.NetworkUserName = "Hosty"
         Settings.SoundOn = False
@@ -191,7 +199,7 @@ Public Class NetworkTests
             client.Show(owner)
             driver.Start()
             client.JoinNetworkGame("JOINPC", IPAddress.Parse("10.0.0.2"), IPAddress.Parse("198.51.100.7"))
-            driver.Stop()
+            deadline = Date.Now
             Assert.True(client.NetworkGameActive)
             Assert.True(WaitFor(Function() client.LabelPlayer0.Text = "Hosty" And client.LabelPlayer1.Text = "Joey" And host.LabelPlayer1.Text = "Joey"))
 
@@ -211,13 +219,13 @@ Public Class NetworkTests
             Assert.Equal("", client.ButtonDie1.Text)
             Assert.Empty(errors)
         Finally
-            driver.Dispose()
             RemoveHandler Application.ThreadException, onError
             For Each board As FrmGame In {host, client}
                 board.NetworkGameActive = False
                 If board.MyNetworkGame IsNot Nothing Then board.MyNetworkGame.CloseConnection()
             Next
             Pump(300)
+            driver.Dispose()
             host.Dispose()
             client.Dispose()
             owner.Dispose()

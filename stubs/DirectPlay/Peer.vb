@@ -1,8 +1,8 @@
 ' Stands in for DirectX 9 managed DirectPlay's Peer (Microsoft.DirectX.DirectPlay.dll), which
-' cannot be had here. It does the work over TCP: the host listens on 127.0.0.1, on the port its
-' device Address names or else the first free one from 2302 to 2400, and every other peer keeps one
-' connection to the host, which tells everyone who joins and leaves and passes messages on.
-' FindHosts asks each of those ports on this machine, or the host and port an Address names.
+' cannot be had here. It does the work over TCP: the host listens on 127.0.0.1, on the first free
+' port from 2302 to 2400, and every other peer keeps one connection to the host, which tells
+' everyone who joins and leaves and passes messages on. FindHosts asks each of those ports on this
+' machine, or the host and port an Address names.
 ' Events are raised on the stand-in's own threads, as DirectPlay raises them on its own.
 Imports System.Collections.Generic
 Imports System.IO
@@ -82,17 +82,11 @@ Namespace Microsoft.DirectX.DirectPlay
 
         Public Sub Host(ByVal applicationDescription As ApplicationDescription, ByVal deviceAddress As Address)
             Dim Created As New PlayerCreatedEventArgs
-            Dim Port, First, Last As Integer
-            First = FirstPort
-            Last = LastPort
-            If deviceAddress IsNot Nothing AndAlso deviceAddress.Port > 0 Then
-                First = deviceAddress.Port
-                Last = deviceAddress.Port
-            End If
+            Dim Port As Integer
 
             SyncLock mLock
                 Close()
-                For Port = First To Last
+                For Port = FirstPort To LastPort
                     Try
                         mListener = New TcpListener(IPAddress.Loopback, Port)
                         mListener.Start()
