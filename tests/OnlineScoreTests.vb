@@ -1,6 +1,7 @@
 Imports System.Diagnostics
 Imports System.IO
 Imports System.Net
+Imports System.Linq
 Imports System.Reflection
 
 ''' <summary>
@@ -69,5 +70,42 @@ Public Class OnlineScoreTests
         form.ButtonSubmit.Text = "Submit Highscore!"
         GetType(Pyramid.frmOnlineHS).GetMethod("ButtonSubmit_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form.ButtonSubmit, EventArgs.Empty})
         Assert.Equal("Submission Successful! You placed 1 of 1 on the All Time scoreboard!", form.LabelOnlineScoreInfo.Text)
+    End Sub
+    <Fact>
+    Public Sub SoloGamePlayedToTheEndChecksTheScoreOnline()
+        Dim board As New Pyramid.FrmGame
+        Dim options As Pyramid.FrmGame.GOptions
+        options.Initialize()
+        options.SetGO(1, 1, 0, 1)
+        options.SetNames("Ann Lee")
+        board.Show()
+        board.SoloGame(options)
+        board.CanClose = True
+        ' Closes the end-of-game message box while it waits.
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        If f.Modal Then f.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        Try
+            ' The computer's own turn logic plays the user's turns until all 88 tiles are gone.
+            For turn As Integer = 1 To 3000
+                If board.EndOfGame Then Exit For
+                board.AITiles()
+            Next
+            Assert.True(board.EndOfGame)
+            Dim online As Pyramid.frmOnlineHS = Pyramid.My.MyProject.Forms.frmOnlineHS
+            If board.Player(0).Score > 100 Then
+                Assert.Equal("You made a high score! Only Registered Users can submit scores >>", online.LabelOnlineScoreInfo.Text)
+            Else
+                Assert.Equal("Too Low! Try Again!", online.LabelOnlineScoreInfo.Text)
+            End If
+            online.Close()
+        Finally
+            closer.Dispose()
+            board.Close()
+        End Try
     End Sub
 End Class
