@@ -288,20 +288,20 @@ Partial Public Class FrmGame
                     Dim Sum As Integer = TileValueByTag(Strings.Left(Msg, 3)) + TileValueByTag(Mid(Msg, 4, 3)) + TileValueByTag(Mid(Msg, 7, 3))
                     Dim Die As Integer = CInt(ButtonDie1.Text) + CInt(ButtonDie2.Text)
                     If Sum Mod Die = 0 Then
-                        If TheScore < Player(PlayerIndex).Score + Die * Sum Then
+                        If TheScore <= Player(PlayerIndex).Score + Die * Sum Then
                             Player(PlayerIndex).Score = TheScore
                         Else
                             UpdateScore(PlayerIndex, "")
                         End If
                     Else
                         If CInt(ButtonDie2.Text) > CInt(ButtonDie1.Text) Then
-                            If TheScore < Player(PlayerIndex).Score + (CInt(ButtonDie2.Text) * Sum) Then
+                            If TheScore <= Player(PlayerIndex).Score + (CInt(ButtonDie2.Text) * Sum) Then
                                 Player(PlayerIndex).Score = TheScore
                             Else
                                 UpdateScore(PlayerIndex, "")
                             End If
                         Else
-                            If TheScore < Player(PlayerIndex).Score + (CInt(ButtonDie1.Text) * Sum) Then
+                            If TheScore <= Player(PlayerIndex).Score + (CInt(ButtonDie1.Text) * Sum) Then
                                 Player(PlayerIndex).Score = TheScore
                             Else
                                 UpdateScore(PlayerIndex, "")

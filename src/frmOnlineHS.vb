@@ -210,6 +210,7 @@ Public Class frmOnlineHS
             myStream = myWebClient.OpenRead("http://vendor.example/ip.php")
             myReader = New System.IO.StreamReader(myStream)
             webData = myReader.ReadToEnd()
+            myReader.Close()
         Catch ex As Exception
         End Try
 
@@ -226,6 +227,7 @@ Public Class frmOnlineHS
             myStream = myWebClient.OpenRead(scoresurl)
             myReader = New System.IO.StreamReader(myStream)
             webData = myReader.ReadToEnd()
+            myReader.Close()
         Catch ex As Exception
             configme.DumpErrorInfo(15, "Could not get scores from server: " & ex.ToString())
         End Try
@@ -245,6 +247,7 @@ Public Class frmOnlineHS
                 myStream = myWebClient.OpenRead(SubmitScoreUrl)
                 myReader = New System.IO.StreamReader(myStream)
                 webData = myReader.ReadToEnd()
+                myReader.Close()
             Catch ex As Exception
                 configme.DumpErrorInfo(15, "Submission error: " & ex.ToString())
             End Try

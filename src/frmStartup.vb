@@ -590,6 +590,7 @@ Public Class frmStartup
             ipStream = ipClient.OpenRead("http://cardgames.example/ip.php")
             Dim reader As New System.IO.StreamReader(ipStream)
             html = reader.ReadToEnd
+            reader.Close()
         Catch ex As Exception
         End Try
         Return html

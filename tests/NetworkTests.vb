@@ -232,4 +232,32 @@ Public Class NetworkTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub HostKeepsAClientCaptureMadeWithNoTimeTaken()
+        Dim board As New FrmGame
+        Dim options As FrmGame.GOptions
+        options.Initialize()
+        options.SetGO(2, 1, 2, 1)
+        options.SetNames("Ann", "Bob")
+        board.Show()
+        board.MultiplayerGame(options)
+        board.CanClose = True
+        Try
+            board.MyNetworkGame = New clsNetworkGameFramework
+            board.Hosting = True
+            board.Turn = 1
+            board.Player(1).Score = 100
+            board.ButtonDie1.Text = "1"
+            board.ButtonDie2.Text = "2"
+            board.Button000.Text = "6"
+            ' Bob's 953: tile 000 (6) with dice 1 and 2 at once, 3 x 6 - 0 = 18, so 118.
+            Dim play As Reflection.MethodInfo = GetType(FrmGame).GetMethod("NetworkGamePlay", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            play.Invoke(board, New Object() {1, "Tiles", "000555555" & "1" & "3" & "118" & "3 x 6 - 0 = 18"})
+            Assert.Equal(118, board.Player(1).Score)
+            Assert.False(board.Button000.Visible)
+        Finally
+            board.Close()
+        End Try
+    End Sub
+
 End Class

@@ -45,8 +45,11 @@ Public Class OnlineScoreTests
     End Function
 
     <Fact>
-    Public Sub PublicAddressParses()
-        Assert.Equal(IPAddress.Loopback, IPAddress.Parse(New Pyramid.frmStartup().GetPublicIPAddress()))
+    Public Sub PublicAddressParsesEveryTime()
+        ' Asked at start, for the IP info and at the end of each game: each answer frees its connection.
+        For i As Integer = 1 To 3
+            Assert.Equal(IPAddress.Loopback, IPAddress.Parse(New Pyramid.frmStartup().GetPublicIPAddress()))
+        Next
     End Sub
 
     <Fact>
