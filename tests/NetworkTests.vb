@@ -9,12 +9,6 @@ Imports Pyramid
 Public Class NetworkTests
     Implements IDisposable
 
-    Private Shared ReadOnly Property Settings() As Pyramid.My.MySettings
-        Get
-            Return Pyramid.My.MySettings.Default
-        End Get
-    End Property
-
     ' Each test's own session, told apart from any other on this machine.
     Private ReadOnly Session As String = "NetTest " & Guid.NewGuid().ToString("N").Substring(0, 8)
     Private ReadOnly OldSettings() As Object = {Settings.SessionName, Settings.NetworkPlayers, Settings.NetworkUserName, Settings.SoundOn}
@@ -47,19 +41,6 @@ Public Class NetworkTests
         Settings.NetworkUserName = CStr(OldSettings(2))
         Settings.SoundOn = CBool(OldSettings(3))
     End Sub
-
-    ''' <summary>
-    ''' Runs the message loop until done() holds; False after 10 seconds.
-    ''' </summary>
-    Private Shared Function WaitFor(ByVal done As Func(Of Boolean)) As Boolean
-        Dim until As Date = Date.Now.AddSeconds(10)
-        Do Until done()
-            If Date.Now > until Then Return False
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return True
-    End Function
 
     ''' <summary>
     ''' Runs the message loop for ms milliseconds, so that anything still on its way arrives.

@@ -1,6 +1,4 @@
 Imports System.Linq
-Imports System.Reflection
-Imports System.Threading
 Imports Pyramid
 
 ''' <summary>
@@ -36,18 +34,6 @@ Public Class PlayTests
     End Function
 
     ''' <summary>
-    ''' Pumps the message loop until done holds or ten seconds pass; returns done.
-    ''' </summary>
-    Private Shared Function Until(ByVal done As Func(Of Boolean)) As Boolean
-        Dim deadline As Date = Date.Now.AddSeconds(10)
-        While Not done() AndAlso Date.Now < deadline
-            Application.DoEvents()
-            Thread.Sleep(10)
-        End While
-        Return done()
-    End Function
-
-    ''' <summary>
     ''' Presses Start Turn unless pressed is False (the roll comes by itself) and waits for the dice.
     ''' </summary>
     Private Shared Function Roll(ByVal board As FrmGame, Optional ByVal press As Boolean = True) As Integer
@@ -55,7 +41,7 @@ Public Class PlayTests
             Assert.Equal("Start Turn", board.Button1.Text)
             board.Button1.PerformClick()
         End If
-        Assert.True(Until(Function() board.GameState = 2), "the dice did not roll")
+        Assert.True(WaitFor(Function() board.GameState = 2), "the dice did not roll")
         Dim d1 As Integer = CInt(board.ButtonDie1.Text), d2 As Integer = CInt(board.ButtonDie2.Text)
         Assert.InRange(d1, 1, 6)
         Assert.InRange(d2, 1, 6)
@@ -70,8 +56,7 @@ Public Class PlayTests
         Dim answer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler answer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                        Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                        asked.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                        asked.Add(MessageText(f))
                                         If asked.Last() = SkipQuestion Then f.DialogResult = DialogResult.Yes Else f.Close()
                                     Next
                                 End Sub
@@ -108,7 +93,7 @@ Public Class PlayTests
             board.ButtonDie2.Text = CStr(value)
             Assert.Equal("Capture Tiles", board.Button1.Text)
             ' Time taken costs a point every two seconds.
-            Assert.True(Until(Function() board.GameTime - board.StartTime >= 4))
+            Assert.True(WaitFor(Function() board.GameTime - board.StartTime >= 4))
             board.Button1.PerformClick()
             Assert.False(board.Button000.Visible)
             Assert.Equal(value * value - (board.GameTime - board.StartTime) \ 2, board.Player(0).Score)
@@ -141,12 +126,12 @@ Public Class PlayTests
         Dim board As FrmGame = Start(Options(1, False, "Ann", "Computer One"))
         Try
             ' The first turn is drawn at random and may be the computer's.
-            Assert.True(Until(Function() board.Turn = 0 AndAlso Not board.AITurn), "the computer kept the first turn")
+            Assert.True(WaitFor(Function() board.Turn = 0 AndAlso Not board.AITurn), "the computer kept the first turn")
             Roll(board)
             Skip(board)
             Assert.Equal(1, board.Turn)
             Dim seen As Integer = board.TextBoxMsg.TextLength
-            Assert.True(Until(Function() board.Turn = 0), "the computer did not play")
+            Assert.True(WaitFor(Function() board.Turn = 0), "the computer did not play")
             Assert.Equal("Start Turn", board.Button1.Text)
             Assert.StartsWith("Computer One: ", board.TextBoxMsg.Text.Substring(seen))
             Assert.Equal(CStr(board.Player(1).Score), board.LabelScore1.Text)

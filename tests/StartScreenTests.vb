@@ -10,59 +10,28 @@ Imports Pyramid
 ''' </summary>
 Public Class StartScreenTests
 
-    Private Shared ReadOnly Property Settings() As Pyramid.My.MySettings
-        Get
-            Return Pyramid.My.MySettings.Default
-        End Get
-    End Property
-
     ''' <summary>
     ''' Runs job on a start screen of an unregistered copy on its first trial day with sound off,
     ''' then closes every form it left open and puts back every setting and RegTries.
     ''' </summary>
     Private Shared Sub OnStartScreen(ByVal job As Action(Of frmStartup))
-        Dim oldSettings As New Dictionary(Of String, Object)
-        For Each p As System.Configuration.SettingsProperty In Settings.Properties
-            oldSettings(p.Name) = Settings(p.Name)
-        Next
-        Dim oldTries As Integer = mReg.RegTries
-        Dim A32 As mReg.ModReg
-        Settings.SoundOn = False
-        Settings.InstallDate = A32.ConvertA32(Date.Today.ToString("yyyy-MM-dd"))
-        Dim start As New frmStartup
-        Try
-            start.Show()
-            job(start)
-        Finally
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                If TypeOf f Is FrmGame Then CType(f, FrmGame).CanClose = True
-                If f IsNot start Then f.Close()
-            Next
-            start.Close()
-            For Each kv As KeyValuePair(Of String, Object) In oldSettings
-                Settings(kv.Key) = kv.Value
-            Next
-            Settings.Save()
-            mReg.RegTries = oldTries
-        End Try
+        KeepingSettings(Sub()
+                            Dim A32 As mReg.ModReg
+                            Settings.SoundOn = False
+                            Settings.InstallDate = A32.ConvertA32(Date.Today.ToString("yyyy-MM-dd"))
+                            Dim start As New frmStartup
+                            Try
+                                start.Show()
+                                job(start)
+                            Finally
+                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                    If TypeOf f Is FrmGame Then CType(f, FrmGame).CanClose = True
+                                    If f IsNot start Then f.Close()
+                                Next
+                                start.Close()
+                            End Try
+                        End Sub)
     End Sub
-
-    ''' <summary>
-    ''' A timer that, while a modal dialog runs, hands every open form of the program to onForm,
-    ''' and after 10 s closes any modal form still open, so that no test can hang.
-    ''' </summary>
-    Private Shared Function Watching(ByVal onForm As Action(Of Form)) As Timer
-        Dim t As New Timer With {.Interval = 100}
-        Dim deadline As Date = Date.Now.AddSeconds(10)
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   onForm(f)
-                                   If Date.Now > deadline AndAlso f.Modal AndAlso Not f.IsDisposed Then f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     Private Shared Function SamePixels(ByVal a As Image, ByVal b As Image) As Boolean
         Dim x As New Bitmap(a), y As New Bitmap(b)

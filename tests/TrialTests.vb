@@ -7,52 +7,24 @@ Imports Pyramid
 ''' </summary>
 Public Class TrialTests
 
-    Private Shared ReadOnly Property Settings() As Pyramid.My.MySettings
-        Get
-            Return Pyramid.My.MySettings.Default
-        End Get
-    End Property
-
     ''' <summary>
     ''' Runs job and puts back what the program changes on the way: every setting, HI, pyramid.hs
     ''' and RegTries.
     ''' </summary>
     Private Shared Sub Restoring(ByVal job As Action)
-        Dim oldSettings As New Dictionary(Of String, Object)
-        For Each p As Configuration.SettingsProperty In Settings.Properties
-            oldSettings(p.Name) = Settings(p.Name)
-        Next
         Dim oldHI() As configme.HighScore = CType(configme.HI.Clone(), configme.HighScore())
         Dim hs As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(configme).Assembly.Location), "pyramid.hs")
         Dim oldFile() As Byte = If(IO.File.Exists(hs), IO.File.ReadAllBytes(hs), Nothing)
-        Dim oldTries As Integer = mReg.RegTries
         Try
-            Settings.SoundOn = False
-            job()
+            KeepingSettings(Sub()
+                                Settings.SoundOn = False
+                                job()
+                            End Sub)
         Finally
-            For Each kv As KeyValuePair(Of String, Object) In oldSettings
-                Settings(kv.Key) = kv.Value
-            Next
-            Settings.Save()
             configme.HI = oldHI
             If oldFile Is Nothing Then IO.File.Delete(hs) Else IO.File.WriteAllBytes(hs, oldFile)
-            mReg.RegTries = oldTries
         End Try
     End Sub
-
-    ''' <summary>
-    ''' A timer that, while a modal dialog runs, hands every open form of the program to onForm.
-    ''' </summary>
-    Private Shared Function Watching(ByVal onForm As Action(Of Form)) As Timer
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   onForm(f)
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     Private Shared Function DaysAgo(ByVal days As Integer) As String
         Dim A32 As mReg.ModReg
@@ -129,13 +101,6 @@ Public Class TrialTests
                       End Try
                   End Sub)
     End Sub
-
-    ''' <summary>
-    ''' The text of a MessageBox, which Mono keeps in a field of its message box form.
-    ''' </summary>
-    Private Shared Function MessageText(ByVal box As Form) As String
-        Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
-    End Function
 
     <Fact>
     Public Sub HighScoreDialogListsTableInOrder()
