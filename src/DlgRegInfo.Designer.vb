@@ -36,9 +36,9 @@ Partial Class DlgRegInfo
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 157.0!))
-        Me.TableLayoutPanel1.Controls.Add(Me.No_Button, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.No_Button, 1, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.Yes_Button, 0, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.OK_Button, 1, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.OK_Button, 2, 0)
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(220, 417)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         Me.TableLayoutPanel1.RowCount = 1
@@ -101,8 +101,8 @@ Partial Class DlgRegInfo
         Me.CancelButton = Me.OK_Button
         Me.ClientSize = New System.Drawing.Size(535, 458)
         Me.ControlBox = False
-        Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Controls.Add(Me.Label1)
         Me.ForeColor = System.Drawing.Color.Black
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False

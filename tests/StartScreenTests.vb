@@ -130,6 +130,12 @@ Public Class StartScreenTests
                               Assert.False(dlg.Yes_Button.Enabled)
                               TickThrough(dlg, 1)
                               Assert.True(dlg.Yes_Button.Enabled AndAlso dlg.No_Button.Enabled AndAlso dlg.OK_Button.Enabled)
+                              ' Each button lies inside the dialog, in front of the text, where a click reaches it.
+                              For Each b As Button In {dlg.Yes_Button, dlg.No_Button, dlg.OK_Button}
+                                  Dim middle As Point = dlg.PointToClient(b.PointToScreen(New Point(b.Width \ 2, b.Height \ 2)))
+                                  Assert.True(dlg.ClientRectangle.Contains(middle), b.Name)
+                                  Assert.Same(dlg.TableLayoutPanel1, dlg.GetChildAtPoint(middle))
+                              Next
                               dlg.Yes_Button.PerformClick()
                               Assert.Equal(DialogResult.Yes, dlg.DialogResult)
                           End Using
