@@ -103,11 +103,6 @@ Partial Public Class FrmGame
                     End Select
                     If NetworkGameActive = False Then
                         NewRoll = True
-                        If NumRolls = -1 Then
-                            NumRolls = -1
-                        Else
-                            NumRolls += 1
-                        End If
                         Turn += 1
                         If Turn = NumPlayers Then Turn = 0
                         Button1.Text = "Start Turn"
@@ -140,11 +135,6 @@ Partial Public Class FrmGame
                                 GameState = 7
                             End If
                             NewRoll = True
-                            If NumRolls = -1 Then
-                                NumRolls = -1
-                            Else
-                                NumRolls += 1
-                            End If
                             ' Message 950 is fixed-width so it can be read by position. It holds
                             ' one digit for Turn (players 0 to 7), "T" or "F" for NewRoll, and two
                             ' characters for NumRolls ("-1" or zero-padded). Then come three

@@ -267,7 +267,7 @@ Partial Public Class FrmGame
             UpdatePlayers()
         Else
             'Disallowes 'join if the max number of players is already playing
-            MyNetworkGame.SendMessage(NetworkPlayerID, 999, "Sorry, but " & MyNetworkGame.SessionName & " is already full!")
+            MyNetworkGame.SendMessage(NetworkPlayerID, 999, 999, "Sorry, but " & MyNetworkGame.SessionName & " is already full!")
         End If
     End Sub
 

@@ -213,19 +213,46 @@ Public Class NetworkTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub HostKeepsAClientCaptureMadeWithNoTimeTaken()
+    ''' <summary>
+    ''' A board of two seats, both taken, as the host sees it.
+    ''' </summary>
+    Private Shared Function HostBoard(ByVal name1 As String, ByVal name2 As String) As FrmGame
         Dim board As New FrmGame
         Dim options As FrmGame.GOptions
         options.Initialize()
         options.SetGO(2, 1, 2, 1)
-        options.SetNames("Ann", "Bob")
+        options.SetNames(name1, name2)
         board.Show()
         board.MultiplayerGame(options)
         board.CanClose = True
+        board.Hosting = True
+        Return board
+    End Function
+
+    <Fact>
+    Public Sub RefusedJoinReachesOnlyTheJoiningPlayer()
+        Dim host As Side = Hosting("Hosty", 3)
+        Dim ann As Side = Joining(host, "Ann")
+        Dim board As FrmGame = HostBoard("Hosty", "Ann")
+        Try
+            board.MyNetworkGame = host.Game
+            ' Both seats of the board are taken, so Bob's join is refused.
+            Dim bob As Side = Joining(host, "Bob")
+            Assert.True(WaitFor(Function() bob.Got.Count = 1))
+            Pump(300)
+            Assert.Equal({"999 999 Sorry, but " & Session & " is already full!"}, bob.Got)
+            Assert.Empty(ann.Got)
+        Finally
+            board.MyNetworkGame = Nothing
+            board.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HostKeepsAClientCaptureMadeWithNoTimeTaken()
+        Dim board As FrmGame = HostBoard("Ann", "Bob")
         Try
             board.MyNetworkGame = New clsNetworkGameFramework
-            board.Hosting = True
             board.Turn = 1
             board.Player(1).Score = 100
             board.ButtonDie1.Text = "1"

@@ -111,11 +111,10 @@ Public Class PlayTests
     Public Sub ChallengeDiceRollThemselvesAndSkipsCostMore()
         Dim board As FrmGame = Start(Options(0, True, "Ann"))
         Try
+            ' Each skip raises the count by one: two in a row cost 1x and 2x their dice.
             Assert.Equal(Roll(board, False), Skip(board))
-            Dim rolls As Integer = board.NumRolls
-            Assert.True(rolls > 0)
             Dim dice As Integer = Roll(board, False)
-            Assert.Equal(dice * (rolls + 1), Skip(board))
+            Assert.Equal(dice * 2, Skip(board))
         Finally
             board.Close()
         End Try
