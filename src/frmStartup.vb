@@ -724,7 +724,11 @@ Public Class frmStartup
     End Sub
 
     Public Sub OpenURL(ByVal URL As String)
-        System.Diagnostics.Process.Start(URL)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", URL)
+        Else
+            System.Diagnostics.Process.Start(URL)
+        End If
     End Sub
 
     Private Sub VisitDraleLixToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VisitDraleLixToolStripMenuItem.Click

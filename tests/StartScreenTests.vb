@@ -204,6 +204,28 @@ Public Class StartScreenTests
     End Sub
 
     <Fact>
+    Public Sub VisitWebSiteHandsTheUrlToTheOpener()
+        OnStartScreen(Sub(start)
+                          ' A recording xdg-open first on PATH.
+                          Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+                          Directory.CreateDirectory(dir)
+                          Dim opener As String = Path.Combine(dir, "xdg-open"), seen As String = Path.Combine(dir, "seen")
+                          File.WriteAllText(opener, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & seen & """" & vbLf)
+                          Diagnostics.Process.Start("chmod", "+x """ & opener & """").WaitForExit()
+                          Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+                          Environment.SetEnvironmentVariable("PATH", dir & ":" & oldPath)
+                          Try
+                              start.VisitDraleLixToolStripMenuItem.PerformClick()
+                              Assert.True(WaitFor(Function() File.Exists(seen) AndAlso File.ReadAllText(seen) <> ""))
+                              Assert.Equal("http://cardgames.example", File.ReadAllText(seen).Trim())
+                          Finally
+                              Environment.SetEnvironmentVariable("PATH", oldPath)
+                              Directory.Delete(dir, True)
+                          End Try
+                      End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SettingsSavedOnExitSurviveReload()
         OnStartScreen(Sub(start)
                           ' Player1 as on a first run: nothing stored for it yet, so it stands at its default.
