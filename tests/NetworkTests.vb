@@ -249,6 +249,30 @@ Public Class NetworkTests
     End Sub
 
     <Fact>
+    Public Sub HostsOwnChallengeSkipRaisesTheCountOnce()
+        Dim board As FrmGame = HostBoard("Ann", "Bob")
+        Try
+            board.MyNetworkGame = New clsNetworkGameFramework
+            board.NetworkGameActive = True
+            board.Player(0).Ready = True
+            board.Player(1).Ready = True
+            board.Turn = 0
+            board.NumRolls = 1
+            board.GameState = 2
+            board.ButtonDie1.Text = "3"
+            board.ButtonDie2.Text = "4"
+            board.Button1.Text = "Skip Turn"
+            ' With one skip counted, the next costs 2 x 7 and moves the count to 2.
+            Assert.Equal(14, PlayTests.Skip(board))
+            Assert.Equal(2, board.NumRolls)
+            Assert.Equal(1, board.Turn)
+        Finally
+            board.NetworkGameActive = False
+            board.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub HostKeepsAClientCaptureMadeWithNoTimeTaken()
         Dim board As FrmGame = HostBoard("Ann", "Bob")
         Try

@@ -51,7 +51,7 @@ Public Class PlayTests
     ''' <summary>
     ''' Presses Skip Turn, answers Yes to its question and returns the points the skip cost.
     ''' </summary>
-    Private Shared Function Skip(ByVal board As FrmGame) As Integer
+    Friend Shared Function Skip(ByVal board As FrmGame) As Integer
         Dim asked As New List(Of String)
         Dim answer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler answer.Tick, Sub()
