@@ -112,13 +112,9 @@ Partial Public Class FrmGame
                             AITurn = True
                         End If
                     Else
-                        ' Message 952 carries MyTurn, the penalty as two digits and the new score.
-                        ' Example: MyTurn 2, penalty 7 and score -30 give "2" + "07" + "-30".
-                        If tmpTotal < 10 Then
-                            MyNetworkGame.SendMessage(952, CStr(MyTurn) + "0" + CStr(tmpTotal) + CStr(Player(Turn).Score))
-                        Else
-                            MyNetworkGame.SendMessage(952, CStr(MyTurn) + CStr(tmpTotal) + CStr(Player(Turn).Score))
-                        End If
+                        ' Message 952 carries MyTurn, the penalty as four digits and the new score.
+                        ' Example: MyTurn 2, penalty 7 and score -30 give "2" + "0007" + "-30".
+                        MyNetworkGame.SendMessage(952, CStr(MyTurn) + Format(tmpTotal, "0000") + CStr(Player(Turn).Score))
                         If Hosting = True Then
                             ' Moves Turn to the next Ready player, wrapping at NumPlayers. At
                             ' least one player must be Ready or this loop never ends.

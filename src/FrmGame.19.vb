@@ -502,7 +502,7 @@ Partial Public Class FrmGame
                 ' In states 2 and 3 the request is repeated only while a die button does not show
                 ' a single digit.
                 If Not IsSingleDigit(ButtonDie1.Text) Or Not IsSingleDigit(ButtonDie2.Text) Then
-                    If UpdateTime = 20 Then
+                    If UpdateTime >= 20 Then
                         UpdateTime = 0
                         MyNetworkGame.SendMessage(946, "Need Info")
                     End If

@@ -269,6 +269,12 @@ Partial Public Class FrmGame
         TempArray(2) = ""
         TempArray(3) = ""
         TempArray(4) = ""
+        'load into temparray playerid, serial number and ipaddress and validate
+        TempArray = Split(msg, ", ", 5, vbTextCompare)
+        ' A malformed message is rejected without sending a 998 reply.
+        If TempArray.Length < 5 OrElse Not Integer.TryParse(TempArray(0), x) Then
+            Return False
+        End If
         'Also find out if player already joined game using a lost network connection
         'If so replace existing connection with existing player info
         i = 0
@@ -283,12 +289,6 @@ Partial Public Class FrmGame
                 Exit For
             End If
         Next i
-        'load into temparray playerid, serial number and ipaddress and validate
-        TempArray = Split(msg, ", ", 5, vbTextCompare)
-        ' A malformed message is rejected without sending a 998 reply.
-        If TempArray.Length < 5 OrElse Not Integer.TryParse(TempArray(0), x) Then
-            Return False
-        End If
         ' A join carrying the host's own ID is rejected.
         If x = MyNetworkGame.PlayerID Then 'if this join is me
             MyNetworkGame.SendMessage(998, CStr(x) & ", Player already exists!")  'Forces disconnect from Server

@@ -155,8 +155,8 @@ Partial Public Class FrmGame
                 Dim Index As Integer = 0
                 Dim Points As Integer = 0
                 Index = CInt(Strings.Left(Msg, 1))
-                Points = CInt(Mid(Msg, 2, 2))
-                TheScore = CInt(Mid(Msg, 4))
+                Points = CInt(Mid(Msg, 2, 4))
+                TheScore = CInt(Mid(Msg, 6))
                 TextBoxChatMessages.AppendText(Player(Index).Name & ": " & "skipped turn, " & -Points & " points" & Environment.NewLine)
                 Select Case Index
                     Case 0

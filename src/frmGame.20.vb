@@ -342,6 +342,9 @@ Partial Public Class FrmGame
 
         ' Sends Message to all clients
         MyNetworkGame.SendMessage(999, 0, message)
+        ' A connection that never had a seat (p = -1), such as a refused join, leaves the seats as
+        ' they are.
+        If p = -1 Then Exit Sub
 
 
         ' Only if game has already started

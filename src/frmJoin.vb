@@ -19,6 +19,8 @@ Public Class frmJoin
             Me.DialogResult = DialogResult.OK
         Else
             MessageBox.Show("Unable to connect.  Error: " & CInt(ErrCode))
+            ' The attempt is over, so the list is pruned and refreshed again.
+            tmrUpdateConnections.Enabled = True
         End If
     End Sub
 

@@ -47,7 +47,7 @@ Public Class frmOnlineHS
                     End If
                 End If
 
-                If Len(scoresarray(1)) > 0 Then
+                If UBound(scoresarray) > 0 AndAlso Len(scoresarray(1)) > 0 Then
                     If IsNumeric(scoresarray(1)) Then
                         score10th = CInt(scoresarray(1))
                     Else
@@ -81,6 +81,8 @@ Public Class frmOnlineHS
                 End If
 
 
+            Else
+                Me.LabelOnlineScoreInfo.Text = "Error in contacting server - please connect to the internet"
             End If
         Else
             Me.LabelOnlineScoreInfo.Text = "Error in contacting server - please connect to the internet"
@@ -160,7 +162,7 @@ Public Class frmOnlineHS
 
         completestring = completestring & "type=" & GameType
         completestring = completestring & "&mode=" & GameMode
-        completestring = completestring & "&name=" & Name
+        completestring = completestring & "&name=" & Uri.EscapeDataString(Name)
         completestring = completestring & "&score=" & Score
         completestring = completestring & "&time=" & GameTime
         completestring = completestring & "&hash=" & Hash

@@ -134,6 +134,34 @@ Public Class NetworkTests
         Assert.Equal(0, joey.Game.PlayerCount)
     End Sub
 
+    <Fact>
+    Public Sub JoinListGoesOnRefreshingAfterAFailedJoin()
+        Dim gone As Side = Hosting("Hosty", 2)
+        Dim joey As New Side
+        Sides.Add(joey)
+        Dim join As New frmJoin(joey.Game)
+        Dim listed As Func(Of List(Of String)) = Function() join.lstSession.Items.Cast(Of Object)().Select(Function(i) i.ToString()).Where(Function(t) t.StartsWith(Session)).ToList()
+        Dim told As New List(Of String)
+        Dim closer As Timer = Watching(Sub(f)
+                                           If f.Modal AndAlso Not f.IsDisposed Then told.Add(MessageText(f)) : f.Close()
+                                       End Sub)
+        Try
+            join.Show()
+            Assert.True(WaitFor(Function() listed().Count = 1))
+            join.lstSession.SelectedItem = join.lstSession.Items.Cast(Of Object)().First(Function(i) i.ToString() = listed()(0))
+            ' The host goes away before the join, which fails; then another host starts.
+            gone.Game.CloseConnection()
+            join.btnJoin.PerformClick()
+            Assert.True(WaitFor(Function() told.Count = 1))
+            Assert.StartsWith("Unable to connect.", told(0))
+            Hosting("Hosty", 3)
+            Assert.True(WaitFor(Function() listed().SequenceEqual({Session & " (Players: 1/3)"})))
+        Finally
+            closer.Dispose()
+            join.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' As two copies play: the client's Join dialog opens before the host starts, lists the
     ''' session, joins; both get ready, the host starts and both show the first turn. Then the
@@ -214,14 +242,14 @@ Public Class NetworkTests
     End Sub
 
     ''' <summary>
-    ''' A board of two seats, both taken, as the host sees it.
+    ''' A board of two seats, or three with name3, all taken, as the host sees it.
     ''' </summary>
-    Private Shared Function HostBoard(ByVal name1 As String, ByVal name2 As String) As FrmGame
+    Private Shared Function HostBoard(ByVal name1 As String, ByVal name2 As String, Optional ByVal name3 As String = "") As FrmGame
         Dim board As New FrmGame
         Dim options As FrmGame.GOptions
         options.Initialize()
-        options.SetGO(2, 1, 2, 1)
-        options.SetNames(name1, name2)
+        options.SetGO(If(name3 = "", 2, 3), 1, 2, 1)
+        options.SetNames(name1, name2, name3)
         board.Show()
         board.MultiplayerGame(options)
         board.CanClose = True
@@ -242,6 +270,13 @@ Public Class NetworkTests
             Pump(300)
             Assert.Equal({"999 999 Sorry, but " & Session & " is already full!"}, bob.Got)
             Assert.Empty(ann.Got)
+            ' Bob, who never had a seat, leaves: the others are told, and the seats stay. The
+            ' handler is called as the leave event calls it, where what it throws is seen.
+            Dim leave As Reflection.MethodInfo = GetType(FrmGame).GetMethod("MyNetworkGame_RemovePlayer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            leave.Invoke(board, New Object() {bob.Game.PlayerID})
+            Assert.True(WaitFor(Function() ann.Got.Count = 1))
+            Assert.Equal({"999 0 Player " & bob.Game.PlayerID & " has disconnected from the game."}, ann.Got)
+            Assert.Equal({"Hosty", "Ann"}, {board.Player(0).Name, board.Player(1).Name})
         Finally
             board.MyNetworkGame = Nothing
             board.Close()
@@ -249,26 +284,96 @@ Public Class NetworkTests
     End Sub
 
     <Fact>
-    Public Sub HostsOwnChallengeSkipRaisesTheCountOnce()
-        Dim board As FrmGame = HostBoard("Ann", "Bob")
+    Public Sub JoinerGivingAKeyInUseOnAnotherRouterIsRefused()
+        Dim host As Side = Hosting("Hosty", 3)
+        Dim ann As Side = Joining(host, "Ann")
+        Dim bob As Side = Joining(host, "Bob")
+        Dim board As FrmGame = HostBoard("Hosty", "Ann", "Bob")
         Try
-            board.MyNetworkGame = New clsNetworkGameFramework
+            board.MyNetworkGame = host.Game
+            board.RouterIP = IPAddress.Parse("198.51.100.7")
+            board.MyIP = IPAddress.Parse("10.0.0.1")
+            board.MyPCName = "HOSTPC"
+            board.ActivePlayers = 3
+            board.Player(0).ID = host.Game.PlayerID
+            board.Player(1).ID = ann.Game.PlayerID
+            board.Player(1).Serial = "ANN-KEY"
+            board.Player(1).RouterIP = "203.0.113.1"
+            board.Player(2).ID = bob.Game.PlayerID
+            ' Bob, behind another router, gives the key that Ann plays with behind hers.
+            bob.Game.SendMessage(986, bob.Game.PlayerID & ", ANN-KEY, 203.0.113.2, 10.0.0.3, BOBPC")
+            Assert.True(WaitFor(Function() bob.Got.Count = 1))
+            Pump(300)
+            Assert.Equal({host.Game.PlayerID & " 998 " & bob.Game.PlayerID & ", Serial Number in use"}, bob.Got)
+            Assert.Equal({"ANN-KEY", "203.0.113.2"}, {board.Player(2).Serial, board.Player(2).RouterIP})
+        Finally
+            board.MyNetworkGame = Nothing
+            board.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClientAsksAgainWhenItsDiceGoBlankLateInATurn()
+        Dim host As Side = Hosting("Hosty", 2)
+        Dim joey As Side = Joining(host, "Joey")
+        Dim board As FrmGame = HostBoard("Hosty", "Joey")
+        Dim tick As Reflection.MethodInfo = GetType(FrmGame).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            board.Timer1.Enabled = False
+            board.Hosting = False
+            board.MyNetworkGame = joey.Game
+            board.NetworkGameActive = True
+            board.ActivePlayers = board.CheckActivePlayers()
+            board.GameState = 2
+            board.ButtonDie1.Text = "5"
+            board.ButtonDie2.Text = "3"
+            ' The dice show for 30 ticks, then one goes blank: the client asks within 20 more.
+            For i As Integer = 1 To 50
+                If i = 31 Then board.ButtonDie1.Text = ""
+                tick.Invoke(board, New Object() {board.Timer1, EventArgs.Empty})
+            Next
+            Assert.True(WaitFor(Function() host.Got.Count = 1))
+            Pump(300)
+            Assert.Equal({joey.Game.PlayerID & " 946 Need Info"}, host.Got)
+        Finally
+            board.NetworkGameActive = False
+            board.MyNetworkGame = Nothing
+            board.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HostsOwnChallengeSkipRaisesTheCountOnceAndReachesTheOtherBoardWhole()
+        Dim host As Side = Hosting("Ann", 2)
+        Dim bob As Side = Joining(host, "Bob")
+        Dim board As FrmGame = HostBoard("Ann", "Bob")
+        Dim other As FrmGame = HostBoard("Ann", "Bob")
+        Try
+            board.MyNetworkGame = host.Game
+            other.Hosting = False
+            other.MyNetworkGame = bob.Game
             board.NetworkGameActive = True
             board.Player(0).Ready = True
             board.Player(1).Ready = True
             board.Turn = 0
-            board.NumRolls = 1
+            board.NumRolls = 8
             board.GameState = 2
-            board.ButtonDie1.Text = "3"
-            board.ButtonDie2.Text = "4"
+            board.ButtonDie1.Text = "6"
+            board.ButtonDie2.Text = "6"
             board.Button1.Text = "Skip Turn"
-            ' With one skip counted, the next costs 2 x 7 and moves the count to 2.
-            Assert.Equal(14, PlayTests.Skip(board))
-            Assert.Equal(2, board.NumRolls)
+            ' With eight skips counted, the next costs 9 x 12 and moves the count to 9; the
+            ' penalty of three figures reaches Bob's board whole.
+            Assert.Equal(108, PlayTests.Skip(board))
+            Assert.Equal(9, board.NumRolls)
             Assert.Equal(1, board.Turn)
+            Assert.True(WaitFor(Function() CStr(other.LabelPlayer0.Tag) = "skipped turn, -108 points"))
+            Assert.Equal("-108", other.LabelScore0.Text)
         Finally
             board.NetworkGameActive = False
+            board.MyNetworkGame = Nothing
+            other.MyNetworkGame = Nothing
             board.Close()
+            other.Close()
         End Try
     End Sub
 

@@ -37,11 +37,39 @@ Public Class OnlineScoreTests
     End Sub
 
     ' As FrmGame.OnlineScores calls it at the end of a solo game won by the user.
-    Private Shared Function CheckScore(ByVal score As Integer) As Pyramid.frmOnlineHS
+    Private Shared Function CheckScore(ByVal score As Integer, Optional ByVal name As String = "Ann Lee") As Pyramid.frmOnlineHS
         Dim form As New Pyramid.frmOnlineHS
         form.SetupHighScoreForm(True)
-        form.CheckOnlineHighScores("Ann Lee", score, 300, "Norm", "Solo", False, True)
+        form.CheckOnlineHighScores(name, score, 300, "Norm", "Solo", False, True)
         Return form
+    End Function
+
+    ''' <summary>
+    ''' Points the program's proxy, until it is stopped, at a server of this test's own that gives
+    ''' this machine's address for ip.php and scores for every other page.
+    ''' </summary>
+    Private Shared Function Answering(ByVal scores As String) As Sockets.TcpListener
+        Dim listener As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim serve As New Threading.Thread(Sub()
+                                              Try
+                                                  Do
+                                                      Using client As Sockets.TcpClient = listener.AcceptTcpClient(), reader As New StreamReader(client.GetStream())
+                                                          Dim target As String = reader.ReadLine().Split(" "c)(1)
+                                                          Do While reader.ReadLine() <> ""
+                                                          Loop
+                                                          Dim body As String = If(target.EndsWith("/ip.php"), "127.0.0.1", scores)
+                                                          Dim reply() As Byte = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Length: " & body.Length & vbCrLf & vbCrLf & body)
+                                                          client.GetStream().Write(reply, 0, reply.Length)
+                                                      End Using
+                                                  Loop
+                                              Catch ex As Sockets.SocketException
+                                                  ' stopped
+                                              End Try
+                                          End Sub) With {.IsBackground = True}
+        serve.Start()
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(listener.LocalEndpoint, IPEndPoint).Port)
+        Return listener
     End Function
 
     <Fact>
@@ -67,8 +95,26 @@ Public Class OnlineScoreTests
     End Sub
 
     <Fact>
+    Public Sub ScoresReplyHoldingNoScoresIsShownAsAnError()
+        Dim server As Sockets.TcpListener = Answering("Server busy")
+        Try
+            Assert.Equal("Error 1 in connecting with server", CheckScore(150).LabelOnlineScoreInfo.Text)
+        Finally
+            server.Stop()
+        End Try
+        ' The address is given, but the scores page answers nothing.
+        server = Answering("")
+        Try
+            Assert.Equal("Error in contacting server - please connect to the internet", CheckScore(150).LabelOnlineScoreInfo.Text)
+        Finally
+            server.Stop()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SubmittedScoreIsPlaced()
-        Dim form As Pyramid.frmOnlineHS = CheckScore(150)
+        ' A name with signs that a web address reads as its own.
+        Dim form As Pyramid.frmOnlineHS = CheckScore(150, "Ann & Lee #1+")
         ' Only a registered copy gets this button; the copy under test cannot register.
         form.ButtonSubmit.Text = "Submit Highscore!"
         GetType(Pyramid.frmOnlineHS).GetMethod("ButtonSubmit_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form.ButtonSubmit, EventArgs.Empty})
