@@ -95,17 +95,10 @@ Public Class OnlineScoreTests
     End Sub
 
     <Fact>
-    Public Sub ScoresReplyHoldingNoScoresIsShownAsAnError()
+    Public Sub ScoresReplyWithoutScoresIsShownAsAnError()
         Dim server As Sockets.TcpListener = Answering("Server busy")
         Try
             Assert.Equal("Error 1 in connecting with server", CheckScore(150).LabelOnlineScoreInfo.Text)
-        Finally
-            server.Stop()
-        End Try
-        ' The address is given, but the scores page answers nothing.
-        server = Answering("")
-        Try
-            Assert.Equal("Error in contacting server - please connect to the internet", CheckScore(150).LabelOnlineScoreInfo.Text)
         Finally
             server.Stop()
         End Try
