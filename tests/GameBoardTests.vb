@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The game board's own rules: the computer's tile choice and the players' hover labels.
 ''' </summary>
@@ -56,8 +54,7 @@ Public Class GameBoardTests
     Public Sub HoveringAScoreShowsThatPlayer()
         Dim board As Pyramid.FrmGame = NewGame(4)
         Try
-            Dim hover As MethodInfo = GetType(Control).GetMethod("OnMouseHover", BindingFlags.NonPublic Or BindingFlags.Instance)
-            hover.Invoke(board.LabelScore3, New Object() {EventArgs.Empty})
+            CallHidden(board.LabelScore3, "OnMouseHover", EventArgs.Empty)
             Assert.StartsWith("Computer Three: ", board.LabelStatus.Text)
         Finally
             board.Close()

@@ -272,8 +272,7 @@ Public Class NetworkTests
             Assert.Empty(ann.Got)
             ' Bob, who never had a seat, leaves: the others are told, and the seats stay. The
             ' handler is called as the leave event calls it, where what it throws is seen.
-            Dim leave As Reflection.MethodInfo = GetType(FrmGame).GetMethod("MyNetworkGame_RemovePlayer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            leave.Invoke(board, New Object() {bob.Game.PlayerID})
+            CallHidden(board, "MyNetworkGame_RemovePlayer", bob.Game.PlayerID)
             Assert.True(WaitFor(Function() ann.Got.Count = 1))
             Assert.Equal({"999 0 Player " & bob.Game.PlayerID & " has disconnected from the game."}, ann.Got)
             Assert.Equal({"Hosty", "Ann"}, {board.Player(0).Name, board.Player(1).Name})
@@ -317,7 +316,6 @@ Public Class NetworkTests
         Dim host As Side = Hosting("Hosty", 2)
         Dim joey As Side = Joining(host, "Joey")
         Dim board As FrmGame = HostBoard("Hosty", "Joey")
-        Dim tick As Reflection.MethodInfo = GetType(FrmGame).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Try
             board.Timer1.Enabled = False
             board.Hosting = False
@@ -330,7 +328,7 @@ Public Class NetworkTests
             ' The dice show for 30 ticks, then one goes blank: the client asks within 20 more.
             For i As Integer = 1 To 50
                 If i = 31 Then board.ButtonDie1.Text = ""
-                tick.Invoke(board, New Object() {board.Timer1, EventArgs.Empty})
+                CallHidden(board, "Timer1_Tick", board.Timer1, EventArgs.Empty)
             Next
             Assert.True(WaitFor(Function() host.Got.Count = 1))
             Pump(300)
@@ -388,8 +386,7 @@ Public Class NetworkTests
             board.ButtonDie2.Text = "2"
             board.Button000.Text = "6"
             ' Bob's 953: tile 000 (6) with dice 1 and 2 at once, 3 x 6 - 0 = 18, so 118.
-            Dim play As Reflection.MethodInfo = GetType(FrmGame).GetMethod("NetworkGamePlay", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            play.Invoke(board, New Object() {1, "Tiles", "000555555" & "1" & "3" & "118" & "3 x 6 - 0 = 18"})
+            CallHidden(board, "NetworkGamePlay", 1, "Tiles", "000555555" & "1" & "3" & "118" & "3 x 6 - 0 = 18")
             Assert.Equal(118, board.Player(1).Score)
             Assert.False(board.Button000.Visible)
         Finally

@@ -2,7 +2,6 @@ Imports System.Diagnostics
 Imports System.IO
 Imports System.Net
 Imports System.Linq
-Imports System.Reflection
 
 ''' <summary>
 ''' The online score jobs against the score server stand-in (stubs/ScoreServer), started for each
@@ -110,7 +109,7 @@ Public Class OnlineScoreTests
         Dim form As Pyramid.frmOnlineHS = CheckScore(150, "Ann & Lee #1+")
         ' Only a registered copy gets this button; the copy under test cannot register.
         form.ButtonSubmit.Text = "Submit Highscore!"
-        GetType(Pyramid.frmOnlineHS).GetMethod("ButtonSubmit_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form.ButtonSubmit, EventArgs.Empty})
+        CallHidden(form, "ButtonSubmit_Click", form.ButtonSubmit, EventArgs.Empty)
         Assert.Equal("Submission Successful! You placed 1 of 1 on the All Time scoreboard!", form.LabelOnlineScoreInfo.Text)
     End Sub
     <Fact>

@@ -1,7 +1,6 @@
 Imports System.Drawing
 Imports System.IO
 Imports System.Linq
-Imports System.Reflection
 Imports Pyramid
 
 ''' <summary>
@@ -46,9 +45,8 @@ Public Class StartScreenTests
 
     ' The benefits dialog's 600 ms timer, run through to its last tick without waiting 25 s.
     Private Shared Sub TickThrough(ByVal dlg As DlgRegInfo, ByVal ticks As Integer)
-        Dim tick As MethodInfo = GetType(DlgRegInfo).GetMethod("Timer1_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
         For i As Integer = 1 To ticks
-            tick.Invoke(dlg, {dlg.Timer1, EventArgs.Empty})
+            CallHidden(dlg, "Timer1_Tick", dlg.Timer1, EventArgs.Empty)
         Next
     End Sub
 

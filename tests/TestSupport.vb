@@ -63,6 +63,14 @@ Friend Module TestSupport
     End Function
 
     ''' <summary>
+    ''' Calls a member that the program keeps to itself (an event handler, say) on target, as the
+    ''' program itself would call it, and returns what it returns.
+    ''' </summary>
+    Friend Function CallHidden(ByVal target As Object, ByVal name As String, ParamArray ByVal args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Function
+
+    ''' <summary>
     ''' The text of a MessageBox, which Mono keeps in a field of its message box form; the form's
     ''' own Text for any other form.
     ''' </summary>

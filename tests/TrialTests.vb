@@ -1,5 +1,4 @@
 Imports System.Linq
-Imports System.Reflection
 Imports Pyramid
 
 ''' <summary>
@@ -132,7 +131,7 @@ Public Class TrialTests
                           board.Player(0).Score = 95
                           board.GameTime = 300
                           ' Reached in the program only behind a valid key, which no test can have.
-                          Dim placed As Object = GetType(FrmGame).GetMethod("CheckHighScores", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(board, Nothing)
+                          Dim placed As Object = CallHidden(board, "CheckHighScores")
                           Assert.True(CBool(placed))
                       End Using
                       Assert.Equal({"Ann", "Dee", "Bob", "Cid"}, configme.HI.Take(4).Select(Function(h) h.Name))
