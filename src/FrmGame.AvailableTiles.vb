@@ -1,5 +1,3 @@
-Imports Microsoft.DirectX.DirectPlay
-Imports System.Media
 Partial Public Class FrmGame
     Inherits Form
 #Region "Error Checking"

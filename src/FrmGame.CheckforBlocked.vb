@@ -1,4 +1,3 @@
-Imports System.Math
 Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 

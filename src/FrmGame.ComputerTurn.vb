@@ -1,7 +1,3 @@
-Imports Microsoft.VisualBasic.DateAndTime
-Imports System.Net.Sockets
-Imports Microsoft.DirectX
-
 Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 

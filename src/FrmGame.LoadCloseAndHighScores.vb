@@ -1,9 +1,3 @@
-Imports System.Net.Sockets
-Imports System.Threading
-Imports System.Drawing.Printing
-Imports System.Math
-Imports System.Runtime.Serialization.Formatters.Binary
-
 Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,3 @@
-Imports System.Threading
-Imports Microsoft.DirectX
-Imports System.Runtime.InteropServices
 Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 

@@ -1,7 +1,6 @@
 Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 
-    'Tile Taging
 #Region "Tile Tagging"
 
     ''' <summary>

@@ -1,10 +1,6 @@
 Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 
-#Region " Vars - Game Options "
-
-#End Region
-
     ''' <summary>
     ''' Writes the ten high-score entries to pyramid.hs beside the executable and to user settings.
     ''' configme.HI must hold at least ten entries.

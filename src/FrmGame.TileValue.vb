@@ -1,5 +1,3 @@
-Imports Microsoft.DirectX.DirectPlay
-
 Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 

@@ -1,14 +1,3 @@
-#Region "Imports"
-
-Imports System.Net.Sockets
-Imports Microsoft.DirectX.DirectPlay
-Imports System.Drawing.Printing
-Imports System.Drawing.Imaging
-Imports System.Math
-Imports System.Media
-
-#End Region
-
 Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 

@@ -1,7 +1,3 @@
-Imports System.Threading
-Imports System.Runtime.InteropServices
-Imports System.Media
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form

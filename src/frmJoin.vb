@@ -1,5 +1,3 @@
-Imports System.Drawing.Drawing2D
-
 ''' <summary>
 ''' Lists sessions reported by objGameClient's EnumHost event and connects to the chosen one.
 ''' </summary>
