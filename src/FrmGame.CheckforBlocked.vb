@@ -284,9 +284,9 @@ Partial Public Class FrmGame
         ' A drop in the total is the only signal that a tile was deselected. A tile whose value is
         ' 0 is still deselected, but no sound plays for it.
         If AmountSelected < P Then
-            ' In game type 1 the sound plays only when Turn is 0. Not applies to the whole
-            ' comparison GameType = 1.
-            If SoundOn And (Turn = 0 Or Not GameType = 1) Then
+            ' In a SinglePlayer game the sound plays only when Turn is 0. Not applies to the whole
+            ' comparison GameType = GameTypes.SinglePlayer.
+            If SoundOn And (Turn = 0 Or Not GameType = GameTypes.SinglePlayer) Then
                 ' Stopping first makes the blocked sound replace any sound that is still playing.
                 My.Computer.Audio.Stop()
                 ' Background mode returns at once, so play continues during the sound. The file is

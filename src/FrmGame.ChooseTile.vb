@@ -766,9 +766,9 @@ Partial Public Class FrmGame
             ' first. That way the sound matches the colour left by this check and not the one from
             ' the previous click.
             TileTotalCheck(False)
-            ' Sound plays only when SoundOn is set. When GameType is 1, it also plays only when
+            ' Sound plays only when SoundOn is set. When GameType is SinglePlayer, it also plays only when
             ' Turn is 0. Every other GameType plays it on any turn.
-            If SoundOn And (Turn = 0 Or GameType <> 1) Then
+            If SoundOn And (Turn = 0 Or GameType <> GameTypes.SinglePlayer) Then
                 ' Color equality in System.Drawing compares the colour's name and known-colour
                 ' state as well as its ARGB value. The label therefore has to be set with these
                 ' named colours to match. A colour built from the same ARGB numbers does not match
@@ -814,7 +814,7 @@ Partial Public Class FrmGame
             LabelTileTotal.Text = CStr(AmountSelected)
             TileTotalCheck(False)
             ' The same sound rules apply to deselecting as to selecting.
-            If SoundOn And (Turn = 0 Or GameType <> 1) Then
+            If SoundOn And (Turn = 0 Or GameType <> GameTypes.SinglePlayer) Then
                 ' Deselect cues use the same colour-to-file pairing as selection, with
                 ' "deselected" in place of "selected".
                 If LabelTileTotal.ForeColor = Color.Yellow Then

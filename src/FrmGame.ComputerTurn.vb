@@ -343,7 +343,7 @@ Partial Public Class FrmGame
             Turn = Turn + 1
             If Turn = NumPlayers Then Turn = 0
             Button1.Text = "Start Turn"
-            GameState = 1
+            GameState = RollDice
             ' Turn has already advanced, so the label names the next player.
             LabelRound.Text = "Round " & Round & " - " & Player(Turn).Name & "'s Turn"
             AmountSelected = 0 : TilesSelected = 0
@@ -355,13 +355,13 @@ Partial Public Class FrmGame
 
         ' RemoveTiles runs after a skip as well as after a capture. A True result ends the round
         ' before any further AI turn is flagged.
-        If GameState <> 0 Then
+        If GameState <> Stopped Then
             If RemoveTiles() = True Then
                 EndRound()
             Else
                 ' Only seats above 0 are flagged for another AI turn. Seat 0 is the seat that gets
                 ' the your-turn sound below.
-                If Turn > 0 And GameType = 1 Then AITurn = True
+                If Turn > 0 And GameType = GameTypes.SinglePlayer Then AITurn = True
             End If
         End If
 

@@ -3,10 +3,10 @@ Partial Public Class FrmGame
 
     Private Sub ButtonDie1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDie2.Click, ButtonDie1.Click
         'rolls the die
-        If GameState = 1 Then
-            ' And binds tighter than Or, so a click rolls on turn 0 of game type 1, or at any time
+        If GameState = RollDice Then
+            ' And binds tighter than Or, so a click rolls on turn 0 of a SinglePlayer game, or at any time
             ' in other game types.
-            If Turn = 0 And GameType = 1 Or GameType <> 1 Then
+            If Turn = 0 And GameType = GameTypes.SinglePlayer Or GameType <> GameTypes.SinglePlayer Then
                 TimerTurn.Enabled = True
                 StartTime = GameTime - 1
                 If SoundOn Then 'plays sound
@@ -33,7 +33,7 @@ Partial Public Class FrmGame
             DieChanged = 0
             TimerTurn.Enabled = False
             Button1.Text = "Skip Turn"
-            GameState = 2
+            GameState = ChooseTiles
             If NetworkGameActive Then
                 ' The payload is MyTurn followed by both faces; turn 1 with dice 3 and 5 sends
                 ' "135".
@@ -47,7 +47,7 @@ Partial Public Class FrmGame
         Dim Min As Integer = 0
         Dim Sec As Integer = 0
 
-        If GameState <> 0 Then 'not paused
+        If GameState <> Stopped Then 'not paused
             GameTime = GameTime + 1
             ' Min holds the seconds within the minute and Sec the whole minutes, so a GameTime of
             ' 125 shows as 2:05.
@@ -70,7 +70,7 @@ Partial Public Class FrmGame
                     AITiles()
                 End If
             Else
-                If GameState = 1 And Turn = MyTurn And NumRolls > -1 Then
+                If GameState = RollDice And Turn = MyTurn And NumRolls > -1 Then
                     TimerTurn.Enabled = True
                     StartTime = GameTime - 1
                 End If

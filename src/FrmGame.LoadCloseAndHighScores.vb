@@ -195,9 +195,9 @@ Partial Public Class FrmGame
         Dim min As Integer = 0
         Dim result As Boolean = False
 
-        ' GameType 2 checks every player from 0 to NumPlayers-1. Otherwise only slot 0 is checked,
+        ' A MultiPlayer game checks every player from 0 to NumPlayers-1. Otherwise only slot 0 is checked,
         ' or only this machine's slot MyTurn in a network game.
-        If GameType = 2 Then
+        If GameType = GameTypes.MultiPlayer Then
             max = NumPlayers - 1
         Else
             ' For multi player game check only your score

@@ -29,7 +29,7 @@ Partial Public Class FrmGame
                         ApplyScores(Mid(Msg, 10, Dice))
                         SyncGameBoard(Mid(Msg, 10 + Dice))
 
-                        GameState = 1
+                        GameState = RollDice
                         LabelRound.Text = "Round " & Round & " - " & Player(Turn).Name & "'s Turn"
                         Button1.Text = "Start Turn"
                         Button1.Enabled = True
@@ -89,7 +89,7 @@ Partial Public Class FrmGame
                 NumRolls = CInt(Mid(Msg, 3, 2))
                 Dice = CInt(Mid(Msg, 5, 3))
                 ApplyScores(Mid(Msg, 8, Dice))
-                GameState = 1
+                GameState = RollDice
                 LabelRound.Text = "Round " & Round & " - " & Player(Turn).Name & "'s Turn"
                 Button1.Text = "Start Turn"
                 Button1.Enabled = True
@@ -197,7 +197,7 @@ Partial Public Class FrmGame
                         End If
                     Loop Until Player(Turn).Ready = True
                     Button1.Text = "Start Turn"
-                    GameState = 1
+                    GameState = RollDice
                     LabelRound.Text = "Round " & Round & " - " & Player(Turn).Name & "'s Turn"
                     If Turn <> MyTurn Then
                         Button1.Text = "Waiting"
@@ -315,7 +315,7 @@ Partial Public Class FrmGame
                         End If
                     Loop Until Player(Turn).Ready = True
                     Button1.Text = "Start Turn"
-                    GameState = 1
+                    GameState = RollDice
                     LabelRound.Text = "Round " & Round & " - " & Me.Player(Turn).Name & "'s Turn"
                     If Turn <> MyTurn Then
                         Button1.Text = "Waiting"

@@ -11,9 +11,9 @@ Partial Public Class FrmGame
                 AddChatMessage(pID, Message)
 
             Case 800 To 807  'more PlayerInfo Incoming
-                ' Player slot messages are only taken by a client in game state 6; the host
+                ' Player slot messages are only taken by a client in the SettingUp state; the host
                 ' ignores them.
-                If Not Hosting And GameState = 6 Then
+                If Not Hosting And GameState = SettingUp Then
                     If SoundOn Then
                         My.Computer.Audio.Stop()
                         My.Computer.Audio.Play(My.Application.Info.DirectoryPath + "\sound\join.wav", AudioPlayMode.Background)

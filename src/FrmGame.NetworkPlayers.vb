@@ -123,13 +123,13 @@ Partial Public Class FrmGame
     Private Sub Updategamestate(ByVal gs As Integer)
         Select Case gs
 
-            Case 0
+            Case Stopped
                 Button1.Text = "Start Game"
 
             Case Waiting
                 Button1.Text = "Waiting"
                 ' Makes this go off only once
-                If GameState = 6 And NetworkGameActive = True Then
+                If GameState = SettingUp And NetworkGameActive = True Then
                     ' If statement is here to stop the 'Ready' notify system
 
                     ButtonReady1.Visible = False
@@ -182,8 +182,8 @@ Partial Public Class FrmGame
                     LabelScore7.Visible = True
                 End If
         End Select
-        ' GameState is assigned after the Select, so the GameState = 6 check above still sees the
-        ' previous state. The Ready buttons, label and sound change only on the step from 6 to
+        ' GameState is assigned after the Select, so the GameState = SettingUp check above still sees the
+        ' previous state. The Ready buttons, label and sound change only on the step from SettingUp to
         ' Waiting, not on repeated Waiting calls.
         GameState = gs
     End Sub
@@ -348,7 +348,7 @@ Partial Public Class FrmGame
 
 
         ' Only if game has already started
-        If GameState = 6 Then
+        If GameState = SettingUp Then
             If Hosting = True Then
                 ' This section is for the Host
 
@@ -406,7 +406,7 @@ Partial Public Class FrmGame
                     Button1.Text = "Start Turn"
                     ' GameState is set directly here, not through Updategamestate, so score label
                     ' visibility and the 6-to-Waiting sound are not applied.
-                    GameState = 1
+                    GameState = RollDice
                     LabelRound.Text = "Round " & Round & " - " & Player(Turn).Name & "'s Turn"
 
                     ' Only the player whose seat equals Turn gets "Start Turn". Everyone else, the
@@ -415,7 +415,7 @@ Partial Public Class FrmGame
                         ' if turn is not met, update.
                         ' This happens if the charactor who left is the REAL character
                         Button1.Text = "Waiting"
-                        GameState = 7
+                        GameState = Waiting
                     End If
 
                     ' Updates Screens

@@ -4,7 +4,7 @@ Partial Public Class FrmGame
     Private Sub ButtonReady_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonReady8.Click, ButtonReady7.Click, ButtonReady6.Click, ButtonReady5.Click, ButtonReady4.Click, ButtonReady3.Click, ButtonReady2.Click, ButtonReady1.Click
         Dim i As Int32
 
-        If GameState = 6 Then 'only allow a game to start when state = 6
+        If GameState = SettingUp Then 'only allow a game to start while setting up
             ' MyTurn is this peer's 0-based slot, while the ready buttons are numbered from 1, so
             ' slot n is always ButtonReady(n+1). Each peer reacts only to the button of its own
             ' slot.
@@ -268,10 +268,10 @@ Partial Public Class FrmGame
                 Player(0).ID = MyNetworkGame.PlayerID
                 Player(0).Serial = My.Settings.RegSerial
                 Player(0).RouterIP = RouterIP.ToString
-                GameType = 3
-                ' State 6 is the ready stage. Ready clicks, the start button check and ready
+                GameType = GameTypes.MultiPlayerNetwork
+                ' SettingUp is the ready stage. Ready clicks, the start button check and ready
                 ' button display only act in this state.
-                GameState = 6
+                GameState = SettingUp
 
                 AddChatMessage(999, "Welcome " & Player(0).Name & " to " & MyNetworkGame.SessionName)
                 UpdatePlayers()
@@ -330,8 +330,8 @@ Partial Public Class FrmGame
                 'the board is initialized by the host on *his* computer and then sent to everyone else
 
                 Turn = 0
-                GameType = 3
-                GameState = 6
+                GameType = GameTypes.MultiPlayerNetwork
+                GameState = SettingUp
 
                 UpdatePlayers()
                 LabelIP.Text = MyIP.ToString
@@ -387,7 +387,7 @@ Partial Public Class FrmGame
     Private Sub TextBoxChatSend_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxChatSend.KeyUp
         ' Keys.Enter has the value 13, so both tests match the same key. An empty box still adds a
         ' blank line locally and sends it.
-        If e.KeyCode = 13 Or e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter Then
             TextBoxChatMessages.AppendText(MyNetworkGame.PlayerName & ": " & TextBoxChatSend.Text & Environment.NewLine)
             TextBoxChatMessages.ScrollToCaret()
             MyNetworkGame.SendMessage(TextBoxChatSend.Text)
@@ -473,7 +473,7 @@ Partial Public Class FrmGame
         End If
 
         If NetworkGameActive And Hosting Then
-            If GameState = 6 Then
+            If GameState = SettingUp Then
                 If EveryoneIsSetup() Then 'everyone has a name and has hit ready
                     Button1.Enabled = True
                 End If
@@ -489,7 +489,7 @@ Partial Public Class FrmGame
                 'we have to resync all players
                 MyNetworkGame.SendMessage(986, MyNetworkGame.PlayerID & ", " & My.Settings.RegSerial & ", " & RouterIP.ToString & ", " & MyIP.ToString & ", " & MyPCName)
             End If
-            If GameState = 7 Then
+            If GameState = Waiting Then
                 'waiting for the host to send game information
                 UpdateTime = UpdateTime + 1
                 If UpdateTime = 40 Then
@@ -497,9 +497,9 @@ Partial Public Class FrmGame
                     MyNetworkGame.SendMessage(946, "Need Info")
                 End If
             End If
-            If GameState = 2 Or GameState = 3 Then
+            If GameState = ChooseTiles Or GameState = CaptureTiles Then
                 UpdateTime = UpdateTime + 1
-                ' In states 2 and 3 the request is repeated only while a die button does not show
+                ' In ChooseTiles and CaptureTiles the request is repeated only while a die button does not show
                 ' a single digit.
                 If Not IsSingleDigit(ButtonDie1.Text) Or Not IsSingleDigit(ButtonDie2.Text) Then
                     If UpdateTime >= 20 Then
@@ -521,7 +521,7 @@ Partial Public Class FrmGame
         ' The clock only runs once GameTime has been set above 0. TimeHalf alternates, so GameTime
         ' goes up on every second tick. That makes it seconds if the timer runs at the 500 ms
         ' assumed for the shutdown.
-        If GameState <> 0 And GameTime > 0 Then
+        If GameState <> Stopped And GameTime > 0 Then
             If TimeHalf Then
                 GameTime = GameTime + 1
                 TimeHalf = False
@@ -540,7 +540,7 @@ Partial Public Class FrmGame
             ' A NumRolls of -1, set for a non-challenge host, keeps the turn timer from starting
             ' here. The check runs every tick while the conditions hold, so StartTime is set again
             ' each time.
-            If GameState = 1 And Turn = MyTurn And NumRolls > -1 Then
+            If GameState = RollDice And Turn = MyTurn And NumRolls > -1 Then
                 'start my turn timer
                 TimerTurn.Enabled = True
                 StartTime = GameTime - 1
@@ -553,7 +553,7 @@ Partial Public Class FrmGame
             Try
                 OnlineScores(WinnerOfGame, True)
             Catch ex As Exception
-                configme.DumpErrorInfo(110, "Game Type: " & GameType & " - Error: " & ex.ToString)
+                configme.DumpErrorInfo(ErrorLevelList.Level_110, "Game Type: " & GameType & " - Error: " & ex.ToString)
             End Try
         End If
     End Sub
@@ -573,7 +573,7 @@ Partial Public Class FrmGame
 
         ' Ready buttons are only ever made visible here, never hidden. Buttons 1 and 2 always show
         ' because at least two slots are assumed.
-        If GameState = 6 Then
+        If GameState = SettingUp Then
             ButtonReady1.Visible = True
             ButtonReady2.Visible = True
             If NumPlayers > 2 Then ButtonReady3.Visible = True

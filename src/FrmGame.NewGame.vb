@@ -304,14 +304,14 @@ Partial Public Class FrmGame
                 ' With one player Turn stays 0 from above.
                 Turn = GetRandomNumber(0, NumPlayers - 1, False)
                 Select Case GameType
-                    Case 1 'versus AI
+                    Case GameTypes.SinglePlayer
                         MyTurn = 0
                         AITurnSequence = 0 'Start AIs turn
                         AIWait = 0
                         ' Example: an AI setting of 2 gives 6000.
                         AIDifficulty = My.Settings.AI * 3000 'multiplied by 3000 (3 seconds) * diffiiculty level
                     ' MyTurn keeps whatever value it already had.
-                    Case 3
+                    Case GameTypes.MultiPlayerNetwork
                         'nothing different
                     Case Else
                         MyTurn = 0
@@ -319,12 +319,12 @@ Partial Public Class FrmGame
             End If
             GameTime = 1
             TimerGame.Enabled = True
-            GameState = 1
+            GameState = RollDice
             LabelRound.Text = "Round 1 - " + Player(Turn).Name + "'s Turn"
             Button1.Text = "Start Turn"
             ' In a game against the AI, only player 0 is the local player. Otherwise AITurn is
             ' left as it was.
-            If Turn > 0 And GameType = 1 Then AITurn = True
+            If Turn > 0 And GameType = GameTypes.SinglePlayer Then AITurn = True
         Else 'Network game active
             Dim SendMessage As String = "", lenSendMessage As Integer = 0, StrMessage As String = ""
             GameTime = 1
@@ -339,7 +339,7 @@ Partial Public Class FrmGame
                         If Turn = NumPlayers Then Turn = 0
                     Loop Until Player(Turn).Ready = True
                 End If
-                GameState = 1
+                GameState = RollDice
                 LabelRound.Text = "Round 1 - " + Player(Turn).Name + "'s Turn"
                 Button1.Text = "Start Turn"
                 ' The host shows the turn, then switches to Waiting when the chosen player is

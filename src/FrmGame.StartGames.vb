@@ -83,7 +83,7 @@ Partial Public Class FrmGame
     ''' Starts a one-player game. NumPlayers is always 1 here, whatever Options.Players holds.
     ''' </summary>
     Public Sub SoloGame(ByVal Options As GOptions)
-        GameType = 0 ' Solo Game
+        GameType = GameTypes.SoloRound
 
         NumPlayers = 1
         NumRounds = Options.Rounds
@@ -110,13 +110,13 @@ Partial Public Class FrmGame
 
         InitializeBoard()
 
-        GameState = 7
+        GameState = Waiting
         Label1.Visible = False
         LabelIP.Visible = False
         ButtonNetwork.Text = "Quit Game"
         SizeDialog()
         UpdatePlayers()
-        Updategamestate(1)
+        Updategamestate(RollDice)
         UpdateScore(-1, "")
         NewGame(True)
     End Sub
@@ -125,7 +125,7 @@ Partial Public Class FrmGame
     ''' Starts a game for Options.Players people at one computer.
     ''' </summary>
     Public Sub SinglePlayerGame(ByVal Options As GOptions)
-        GameType = 1 ' Single Player
+        GameType = GameTypes.SinglePlayer
         NumPlayers = Options.Players
         NumRounds = Options.Rounds
         If Options.Challenge Then
@@ -185,23 +185,23 @@ Partial Public Class FrmGame
 
         InitializeBoard()
 
-        GameState = 7
+        GameState = Waiting
         Label1.Visible = False
         LabelIP.Visible = False
         ButtonNetwork.Text = "Quit Game"
         SizeDialog()
         UpdatePlayers()
-        Updategamestate(1)
+        Updategamestate(RollDice)
         UpdateScore(-1, "")
         NewGame(True)
     End Sub
 
     ''' <summary>
-    ''' Same setup as SinglePlayerGame except GameType 2. Every player, including network players,
+    ''' Same setup as SinglePlayerGame except GameType MultiPlayer. Every player, including network players,
     ''' starts with ID -1 here.
     ''' </summary>
     Public Sub MultiplayerGame(ByVal Options As GOptions)
-        GameType = 2 ' Multiplayer
+        GameType = GameTypes.MultiPlayer
         NumPlayers = Options.Players
         NumRounds = Options.Rounds
         If Options.Challenge Then
@@ -260,13 +260,13 @@ Partial Public Class FrmGame
 
         InitializeBoard()
 
-        GameState = 7
+        GameState = Waiting
         Label1.Visible = False
         LabelIP.Visible = False
         ButtonNetwork.Text = "Quit Game"
         SizeDialog()
         UpdatePlayers()
-        Updategamestate(1)
+        Updategamestate(RollDice)
         UpdateScore(-1, "")
         NewGame(True)
     End Sub

@@ -75,8 +75,8 @@ Partial Public Class FrmGame
       Button201.Click, Button211.Click, Button221.Click, Button202.Click, Button212.Click, Button222.Click, _
       Button300.Click, Button310.Click, Button301.Click, Button311.Click, Button400.Click
 
-        ' Clicks are ignored unless the game is in state 2, the state that waits for a choice.
-        If GameState = 2 Then
+        ' Clicks are ignored unless the game is in ChooseTiles, the state that waits for a choice.
+        If GameState = ChooseTiles Then
             ' And does not short-circuit, so both die texts are always checked, and a tile is
             ' picked only when both pass.
             If IsSingleDigit(ButtonDie1.Text) And IsSingleDigit(ButtonDie2.Text) Then

@@ -24,7 +24,7 @@ Partial Public Class FrmGame
             MessageBox.Show("Too many tiles selected! Only 3 allowed per turn. Try again.", "Pyramid", MessageBoxButtons.OK)
             ' On failure, TilesSelected and AmountSelected are left as they are, so the player's
             ' selection stays in place for another try.
-            GameState = 2
+            GameState = ChooseTiles
             If SoundOn And AI_Turn = False Then
                 My.Computer.Audio.Stop()
                 My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\sound\incorrect.wav", AudioPlayMode.Background)
@@ -142,9 +142,9 @@ Partial Public Class FrmGame
                     ' Round is only shown here. Passing the turn never advances it in this
                     ' function.
                     LabelRound.Text = "Round " & CStr(Round) & " - " & Player(Turn).Name & "'s Turn"
-                    ' GameState 1 is set only when the turn passes. GameState 2 is set only on a
+                    ' RollDice is set only when the turn passes. ChooseTiles is set only on a
                     ' failed attempt.
-                    GameState = 1
+                    GameState = RollDice
                 End If
 
             Else
@@ -244,7 +244,7 @@ Partial Public Class FrmGame
                         Button1.Text = "Start Turn"
 
                         LabelRound.Text = "Round " & CStr(Round) & " - " & Player(Turn).Name & "'s Turn"
-                        GameState = 1
+                        GameState = RollDice
                     End If
 
                 Else
@@ -340,13 +340,13 @@ Partial Public Class FrmGame
                             Button1.Text = "Start Turn"
 
                             LabelRound.Text = "Round " & CStr(Round) & " - " & Player(Turn).Name & "'s Turn"
-                            GameState = 1
+                            GameState = RollDice
                         End If
 
                     Else
                         ' A rejected capture leaves the selection, the score and the turn
                         ' unchanged. Only GameState and the sound are affected.
-                        GameState = 2
+                        GameState = ChooseTiles
 
                         If SoundOn And AI_Turn = False Then
                             My.Computer.Audio.Stop()

@@ -2,8 +2,9 @@ Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Handles the main button by GameState: 0 starts a game, 1 rolls, 2 skips the turn with a
-    ''' penalty, 3 captures and 6 starts once all are ready. States 5 and 7 do nothing.
+    ''' Handles the main button by GameState: Stopped starts a game, RollDice rolls, ChooseTiles
+    ''' skips the turn with a penalty, CaptureTiles captures and SettingUp starts once all are
+    ''' ready. EndGame and Waiting do nothing.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As System.EventArgs) Handles Button1.Click
         Dim tmpTotal As Integer
@@ -14,9 +15,9 @@ Partial Public Class FrmGame
 
         ' While the button reads "Capture Tiles", a click always captures, whatever GameState
         ' holds.
-        If Button1.Text = "Capture Tiles" Then GameState = 3
+        If Button1.Text = "Capture Tiles" Then GameState = CaptureTiles
         Select Case GameState
-            Case 0
+            Case Stopped
                 If NetworkGameActive = False Then
                     NewGame(True)
                 ElseIf Hosting = True Then
@@ -33,10 +34,10 @@ Partial Public Class FrmGame
                     MyNetworkGame.SendMessage(Player(0).ID, Player(MyTurn).ID, 0, "Please start a new game")
                     AddChatMessage(Player(MyTurn).ID, "Requesting host to start a new game")
                 End If
-            Case 1 ' Roll Dice
-                ' And binds tighter than Or. In GameType 1 only Turn 0 can roll; in other game
+            Case RollDice
+                ' And binds tighter than Or. In a SinglePlayer game only Turn 0 can roll; in other game
                 ' types any turn can.
-                If Turn = 0 And GameType = 1 Or GameType <> 1 Then
+                If Turn = 0 And GameType = GameTypes.SinglePlayer Or GameType <> GameTypes.SinglePlayer Then
                     TimerTurn.Enabled = True
                     StartTime = GameTime - 1
                     If SoundOn = True Then
@@ -44,7 +45,7 @@ Partial Public Class FrmGame
                         My.Computer.Audio.Play(My.Application.Info.DirectoryPath + "\sound\dice-shake-roll.wav", AudioPlayMode.Background)
                     End If
                 End If
-            Case 2 ' Played
+            Case ChooseTiles
                 If SoundOn = True Then
                     My.Computer.Audio.Stop()
                     My.Computer.Audio.Play(My.Application.Info.DirectoryPath + "\sound\error.wav", AudioPlayMode.Background)
@@ -95,9 +96,9 @@ Partial Public Class FrmGame
                         Turn += 1
                         If Turn = NumPlayers Then Turn = 0
                         Button1.Text = "Start Turn"
-                        GameState = 1
+                        GameState = RollDice
                         LabelRound.Text = "Round " + CStr(Round) + " - " + Player(Turn).Name + "'s Turn"
-                        If Turn > 0 And GameType = 1 Then
+                        If Turn > 0 And GameType = GameTypes.SinglePlayer Then
                             AITurn = True
                         End If
                     Else
@@ -112,12 +113,12 @@ Partial Public Class FrmGame
                                 If Turn = NumPlayers Then Turn = 0
                             Loop While Player(Turn).Ready = False
                             Button1.Text = "Start Turn"
-                            GameState = 1
+                            GameState = RollDice
                             LabelRound.Text = "Round " + CStr(Round) + " - " + Player(Turn).Name + "'s Turn"
                             ' After moving on, the host waits unless the new turn is its own.
                             If Turn <> MyTurn Then
                                 Button1.Text = "Waiting"
-                                GameState = 7
+                                GameState = Waiting
                             End If
                             NewRoll = True
                             ' Message 950 is fixed-width so it can be read by position. It holds
@@ -156,7 +157,7 @@ Partial Public Class FrmGame
                         End If
                     End If
                 End If
-            Case 3 ' capture tiles
+            Case CaptureTiles
                 If TryCapture(False) = True Then
                     If NetworkGameActive = True Then
                         tmpNewScore = CStr(Player(MyTurn).Score)
@@ -205,7 +206,7 @@ Partial Public Class FrmGame
                             LabelRound.Text = "Round " + CStr(Round) + " - " + Player(Turn).Name + "'s Turn"
                             If Turn <> MyTurn Then
                                 Button1.Text = "Waiting"
-                                GameState = 7
+                                GameState = Waiting
                             End If
                             ' When RemoveTiles ends the round, EndRound sends its own board and
                             ' 950 message, so this branch leaves before sending one.
@@ -259,22 +260,22 @@ Partial Public Class FrmGame
                             Else
                                 NewRoll = False
                             End If
-                            If Turn > 0 And GameType = 1 Then
+                            If Turn > 0 And GameType = GameTypes.SinglePlayer Then
                                 AITurn = True
                             End If
                         End If
                     End If
                 End If
-            Case 5 ' Waiting
-            Case 6 ' Ready
+            Case EndGame
+            Case SettingUp
                 If Button1.Text = "Start Game" Then
                     If SoundOn = True Then
                         My.Computer.Audio.Stop()
                         My.Computer.Audio.Play(My.Application.Info.DirectoryPath + "\sound\allready.wav", AudioPlayMode.Background)
                     End If
-                    GameState = 7
+                    GameState = Waiting
                     Button1.Text = "Waiting"
-                    ' Sends 981 with GameState 7 first, then 949 with GameTime after NewGame has
+                    ' Sends 981 with GameState Waiting first, then 949 with GameTime after NewGame has
                     ' run.
                     If NetworkGameActive = True Then MyNetworkGame.SendMessage(981, CStr(GameState))
                     ButtonReady1.Visible = False
@@ -292,7 +293,7 @@ Partial Public Class FrmGame
                         MyNetworkGame.SendMessage(949, CStr(GameTime))
                     End If
                 End If
-            Case 7 ' Wait
+            Case Waiting
         End Select
 
     End Sub
@@ -321,7 +322,7 @@ Partial Public Class FrmGame
             End If
             Round += 1
             InitializeBoard()
-            GameState = 1
+            GameState = RollDice
             ' The starting player of the new round is random and may not be Ready; in network
             ' games the loop below moves on to the next Ready player.
             Turn = configme.GetRandomNumber(0, NumPlayers - 1, False)
@@ -350,7 +351,7 @@ Partial Public Class FrmGame
                 LabelRound.Text = "Round " + CStr(Round) + " - " + Player(Turn).Name + "'s Turn"
                 If Turn <> MyTurn Then
                     Button1.Text = "Waiting"
-                    GameState = 7
+                    GameState = Waiting
                 End If
                 ' Same 950 layout as built in Button1_Click.
                 tmpMsg = ""
@@ -388,7 +389,7 @@ Partial Public Class FrmGame
             TileTotalCheck(True)
             TilesSelected = 0
             Button1.Text = "Start Game"
-            GameState = 0
+            GameState = Stopped
             TimerGame.Enabled = False
             If NumPlayers > 1 Then
                 If NetworkGameActive = False Then
@@ -478,10 +479,10 @@ Partial Public Class FrmGame
                 End If
             End If
         End If
-        ' GameState is 0 only after the last round. The computer gets the turn only when a new
+        ' GameState is Stopped only after the last round. The computer gets the turn only when a new
         ' round started and Turn is not the human player at 0.
-        If GameState <> 0 Then
-            If Turn > 0 And GameType = 1 Then
+        If GameState <> Stopped Then
+            If Turn > 0 And GameType = GameTypes.SinglePlayer Then
                 AITurn = True
             End If
         End If

@@ -70,7 +70,7 @@ Partial Public Class FrmGame
     Public Turn As Integer = 0      'Active player
     Public MyTurn As Integer = 0    'This players turn number
     Public GameState As Integer = Stopped   'And holds the current game state type             
-    Public GameType As Integer = 0  '0=regular game,1=tournment game
+    Public GameType As Integer = 0  'a GameTypes value
     Public EndOfGame As Boolean = False
     ''' <summary>
     ''' -1 lies outside the Player indices 0 to 8, so it can never be mistaken for a real player.

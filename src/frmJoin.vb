@@ -13,7 +13,7 @@ Public Class frmJoin
 
     Private Sub Connected(ByVal Connected As Boolean, ByVal ErrCode As Microsoft.DirectX.DirectPlay.ResultCode) Handles objGameClient.ConnectionResult
         ' Only ErrCode decides success; setting DialogResult closes the modal dialog.
-        If ErrCode = 0 Then
+        If ErrCode = Microsoft.DirectX.DirectPlay.ResultCode.Success Then
             Me.DialogResult = DialogResult.OK
         Else
             MessageBox.Show("Unable to connect.  Error: " & CInt(ErrCode))

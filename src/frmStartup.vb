@@ -369,19 +369,18 @@ Public Class frmStartup
     ''' an earlier call.
     ''' </summary>
     Private Sub LoadGameOptions(ByVal gametype As Integer)
-        'gametype 0 = solo game 1 = single player game 2=multiplayer
         'first store our common game options in class
         GameOptions.Game = gametype
         GameOptions.Sound = SoundItem.Checked
         Select Case gametype
-            Case 0
+            Case GameTypes.SoloRound
                 ' A solo game always has one player, whatever NumericUpDown1 shows.
                 GameOptions.Players = 1
                 GameOptions.Rounds = CInt(NumericUpDown2.Value)
                 GameOptions.AIDiff = CInt(NumericUpDown3.Value)
                 GameOptions.Challenge = CheckBoxChallenge.Checked
                 GameOptions.Name1 = TextBox1.Text
-            Case 1
+            Case GameTypes.SinglePlayer
                 GameOptions.Players = CInt(NumericUpDown1.Value)
                 GameOptions.Rounds = CInt(NumericUpDown2.Value)
                 GameOptions.AIDiff = CInt(NumericUpDown3.Value)
@@ -396,7 +395,7 @@ Public Class frmStartup
                 If GameOptions.Players > 5 Then GameOptions.Name6 = "Computer Five"
                 If GameOptions.Players > 6 Then GameOptions.Name7 = "Computer Six"
                 If GameOptions.Players > 7 Then GameOptions.Name8 = "Computer Seven"
-            Case 2
+            Case GameTypes.MultiPlayer
                 GameOptions.Players = CInt(NumericUpDown1.Value)
                 GameOptions.Rounds = CInt(NumericUpDown2.Value)
                 GameOptions.AIDiff = CInt(NumericUpDown3.Value)
@@ -771,7 +770,7 @@ Public Class frmStartup
             Dim FrmPyra As New FrmGame
             ' LoadGameOptions has to run before SaveSettings, which reads its values from
             ' GameOptions.
-            LoadGameOptions(0)
+            LoadGameOptions(GameTypes.SoloRound)
             SaveSettings()
             Me.Visible = False
             FrmPyra.Show(Me)
@@ -796,7 +795,7 @@ Public Class frmStartup
             ' A game against the computer needs at least one opponent, so one player is raised to
             ' two.
             If NumericUpDown1.Value = 1 Then NumericUpDown1.Value = 2
-            LoadGameOptions(1)
+            LoadGameOptions(GameTypes.SinglePlayer)
             SaveSettings()
             Dim FrmPyra As New FrmGame
             Me.Visible = False
@@ -821,7 +820,7 @@ Public Class frmStartup
             ' Raising the count to two before OKtoStartGame makes a second name required.
             If NumericUpDown1.Value = 1 Then NumericUpDown1.Value = 2
             If OKtoStartGame() Then
-                LoadGameOptions(2)
+                LoadGameOptions(GameTypes.MultiPlayer)
                 SaveSettings()
                 Dim FrmPyra As New FrmGame
                 Me.Visible = False
