@@ -7,7 +7,7 @@ Public Class GameBoardTests
         Dim board As New Pyramid.FrmGame
         Dim options As Pyramid.FrmGame.GOptions
         options.Initialize()
-        options.SetGO(players, 1, 1, 9)
+        options.SetGO(players, 1, Pyramid.GameTypes.SinglePlayer, 9)
         options.SetNames("Player One", "Computer One", "Computer Two", "Computer Three")
         board.Show()
         board.SinglePlayerGame(options)

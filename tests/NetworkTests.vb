@@ -3,7 +3,7 @@ Imports System.Net
 Imports Pyramid
 
 ''' <summary>
-''' Network play on loopback (issue 4): the two network classes over the DirectPlay stand-in, then a
+''' Network play on loopback: the two network classes over the DirectPlay stand-in, then a
 ''' game between two FrmGame boards from the lobby to the first turn.
 ''' </summary>
 Public Class NetworkTests
@@ -248,7 +248,7 @@ Public Class NetworkTests
         Dim board As New FrmGame
         Dim options As FrmGame.GOptions
         options.Initialize()
-        options.SetGO(If(name3 = "", 2, 3), 1, 2, 1)
+        options.SetGO(If(name3 = "", 2, 3), 1, GameTypes.MultiPlayer, 1)
         options.SetNames(name1, name2, name3)
         board.Show()
         board.MultiplayerGame(options)
@@ -322,7 +322,7 @@ Public Class NetworkTests
             board.MyNetworkGame = joey.Game
             board.NetworkGameActive = True
             board.ActivePlayers = board.CheckActivePlayers()
-            board.GameState = 2
+            board.GameState = FrmGame.ChooseTiles
             board.ButtonDie1.Text = "5"
             board.ButtonDie2.Text = "3"
             ' The dice show for 30 ticks, then one goes blank: the client asks within 20 more.
@@ -355,7 +355,7 @@ Public Class NetworkTests
             board.Player(1).Ready = True
             board.Turn = 0
             board.NumRolls = 8
-            board.GameState = 2
+            board.GameState = FrmGame.ChooseTiles
             board.ButtonDie1.Text = "6"
             board.ButtonDie2.Text = "6"
             board.Button1.Text = "Skip Turn"

@@ -4,7 +4,7 @@ Imports System.Net
 Imports System.Linq
 
 ''' <summary>
-''' The online score jobs against the score server stand-in (stubs/ScoreServer), started for each
+''' The online score checks against the score server stand-in (stubs/ScoreServer), started for each
 ''' test from a fresh folder so that it holds no scores, and reached as the start command reaches
 ''' it: as the program's web proxy.
 ''' </summary>
@@ -117,7 +117,7 @@ Public Class OnlineScoreTests
         Dim board As New Pyramid.FrmGame
         Dim options As Pyramid.FrmGame.GOptions
         options.Initialize()
-        options.SetGO(1, 1, 0, 1)
+        options.SetGO(1, 1, Pyramid.GameTypes.SoloRound, 1)
         options.SetNames("Ann Lee")
         board.Show()
         board.SoloGame(options)

@@ -10,8 +10,8 @@ Public Class PlayTests
     Private Const SkipQuestion As String = "Are you sure you want to skip your turn?"
 
     ''' <summary>
-    ''' Options as the start screen passes them (one round, level 1, sound off) for game 0 solo,
-    ''' 1 against the computer or 2 hot-seat.
+    ''' Options as the start screen passes them (one round, level 1, sound off) for a solo game, a
+    ''' game against the computer or a hot-seat game.
     ''' </summary>
     Private Shared Function Options(ByVal game As Integer, ByVal challenge As Boolean, ByVal name1 As String, Optional ByVal name2 As String = "") As FrmGame.GOptions
         Dim o As FrmGame.GOptions
@@ -25,9 +25,9 @@ Public Class PlayTests
         Dim board As New FrmGame
         board.Show(owner)
         Select Case o.Game
-            Case 0 : board.SoloGame(o)
-            Case 1 : board.SinglePlayerGame(o)
-            Case 2 : board.MultiplayerGame(o)
+            Case GameTypes.SoloRound : board.SoloGame(o)
+            Case GameTypes.SinglePlayer : board.SinglePlayerGame(o)
+            Case GameTypes.MultiPlayer : board.MultiplayerGame(o)
         End Select
         If owner Is Nothing Then board.CanClose = True
         Return board
@@ -41,7 +41,7 @@ Public Class PlayTests
             Assert.Equal("Start Turn", board.Button1.Text)
             board.Button1.PerformClick()
         End If
-        Assert.True(WaitFor(Function() board.GameState = 2), "the dice did not roll")
+        Assert.True(WaitFor(Function() board.GameState = FrmGame.ChooseTiles), "the dice did not roll")
         Dim d1 As Integer = CInt(board.ButtonDie1.Text), d2 As Integer = CInt(board.ButtonDie2.Text)
         Assert.InRange(d1, 1, 6)
         Assert.InRange(d2, 1, 6)
@@ -76,7 +76,7 @@ Public Class PlayTests
 
     <Fact>
     Public Sub PersonRollsPicksFreeTilesCapturesAndSkips()
-        Dim board As FrmGame = Start(Options(0, False, "Ann"))
+        Dim board As FrmGame = Start(Options(GameTypes.SoloRound, False, "Ann"))
         Try
             Roll(board)
             board.Button000.PerformClick()
@@ -109,7 +109,7 @@ Public Class PlayTests
 
     <Fact>
     Public Sub ChallengeDiceRollThemselvesAndSkipsCostMore()
-        Dim board As FrmGame = Start(Options(0, True, "Ann"))
+        Dim board As FrmGame = Start(Options(GameTypes.SoloRound, True, "Ann"))
         Try
             ' Each skip raises the count by one: two in a row cost 1x and 2x their dice.
             Assert.Equal(Roll(board, False), Skip(board))
@@ -122,7 +122,7 @@ Public Class PlayTests
 
     <Fact>
     Public Sub ComputerTakesItsTurnAndHandsItBack()
-        Dim board As FrmGame = Start(Options(1, False, "Ann", "Computer One"))
+        Dim board As FrmGame = Start(Options(GameTypes.SinglePlayer, False, "Ann", "Computer One"))
         Try
             ' The first turn is drawn at random and may be the computer's.
             Assert.True(WaitFor(Function() board.Turn = 0 AndAlso Not board.AITurn), "the computer kept the first turn")
@@ -141,7 +141,7 @@ Public Class PlayTests
 
     <Fact>
     Public Sub HotSeatTurnPassesBetweenThePeopleSeated()
-        Dim board As FrmGame = Start(Options(2, False, "Ann", "Bob"))
+        Dim board As FrmGame = Start(Options(GameTypes.MultiPlayer, False, "Ann", "Bob"))
         Try
             Dim names() As String = {"Ann", "Bob"}
             Dim first As Integer = board.Turn
@@ -162,7 +162,7 @@ Public Class PlayTests
             owner.Show()
             For Each leave As Action(Of FrmGame) In New Action(Of FrmGame)() {Sub(b As FrmGame) b.ButtonNetwork.PerformClick(), Sub(b As FrmGame) b.Close()}
                 owner.Visible = False
-                Dim board As FrmGame = Start(Options(0, False, "Ann"), owner)
+                Dim board As FrmGame = Start(Options(GameTypes.SoloRound, False, "Ann"), owner)
                 Try
                     Assert.Equal("Quit Game", board.ButtonNetwork.Text)
                     leave(board)

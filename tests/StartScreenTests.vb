@@ -4,7 +4,7 @@ Imports System.Linq
 Imports Pyramid
 
 ''' <summary>
-''' The start screen's jobs besides Start Solo: a game against the computer, the menu's dialogs,
+''' What the start screen does besides Start Solo: a game against the computer, the menu's dialogs,
 ''' sound, the rounds limit of the trial, the benefits dialog and the settings kept on exit.
 ''' </summary>
 Public Class StartScreenTests

@@ -1,7 +1,7 @@
 Imports System.Linq
 
 ''' <summary>
-''' The start job: the start screen loads with the trial title and starts a solo game on the board.
+''' Start: the start screen loads with the trial title and starts a solo game on the board.
 ''' </summary>
 Public Class StartTests
 

@@ -2,7 +2,7 @@ Imports System.Linq
 Imports Pyramid
 
 ''' <summary>
-''' The trial, the registration, the local high-score table and the random draws (issue 3).
+''' The trial, the registration, the local high-score table and the random draws.
 ''' </summary>
 Public Class TrialTests
 
