@@ -10,7 +10,7 @@ Partial Public Class FrmGame
     Private Sub CheckforBlocked(ByVal tag As String)
         ' The total before any deduction is kept so the end of the method can tell whether a tile
         ' was actually deselected.
-        Dim P As Integer = AmountSelected
+        Dim OldAmount As Integer = AmountSelected
         Select Case tag
             Case "010"
                 ' In layer 0, a tile is blocked when the tiles one row before and one row after it
@@ -283,7 +283,7 @@ Partial Public Class FrmGame
         End Select
         ' A drop in the total is the only signal that a tile was deselected. A tile whose value is
         ' 0 is still deselected, but no sound plays for it.
-        If AmountSelected < P Then
+        If AmountSelected < OldAmount Then
             ' In a SinglePlayer game the sound plays only when Turn is 0. Not applies to the whole
             ' comparison GameType = GameTypes.SinglePlayer.
             If SoundOn And (Turn = 0 Or Not GameType = GameTypes.SinglePlayer) Then

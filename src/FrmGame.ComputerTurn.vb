@@ -9,27 +9,18 @@ Partial Public Class FrmGame
     ''' </summary>
     Public Sub AITiles()
 
-        Dim TilesToCapture As Int32, found As Int32, i As Int32, iii As Int32
+        Dim tileCount As Int32, i As Int32, die1 As Int32
         Dim TilesRemaining(88) As String
 
-        TilesToCapture = 0
-        found = 0
-        iii = 0
+        Dim die2 As Int32, tileSum As Int32
 
-        Dim value1 As Int32, value2 As Int32
-        value1 = 0 : value2 = 0
+        Dim attempts As Int32
 
-        Dim value3 As Int32
+        Dim diceSum As Int32, dieDivisor As Int32
 
-        Dim capture1 As Int32, capture2 As Int32
-        capture1 = 0 : capture2 = 0
-
-        Dim Tilehold(3) As String
-        Dim Tags(3) As Int32
-        Dim tiles As Boolean
-        Dim tileSkip As Boolean
-        tiles = False
-        tileSkip = False
+        Dim picks(3) As Int32
+        Dim tilesFound As Boolean
+        Dim mustSkip As Boolean
 
         ' At AIDifficulty 100 the range is 12.95 to 16.95 before GetRandomNumber handles the
         ' bounds, so difficulty shifts the bounds only slightly.
@@ -45,299 +36,293 @@ Partial Public Class FrmGame
             Next i
         End If
 
-        i = 0
-        Tilehold(0) = ""
-        Tilehold(1) = ""
-        Tilehold(2) = ""
+        picks(0) = -1
+        picks(1) = -1
+        picks(2) = -1
 
-        Tags(0) = -1
-        Tags(1) = -1
-        Tags(2) = -1
-
-        ' found becomes the index of the first empty entry, which is the tile count if the list is
-        ' packed from the front. If no slot in 0 to 87 is empty, found stays 0 and the small-board
+        ' tileCount becomes the index of the first empty entry, which is the tile count if the list is
+        ' packed from the front. If no slot in 0 to 87 is empty, tileCount stays 0 and the small-board
         ' branch below is used.
         TilesRemaining = GetAvailableTiles()
-        i = 0
         For i = 0 To 87
-            If TilesRemaining(i) = "" Then found = i : Exit For
+            If TilesRemaining(i) = "" Then tileCount = i : Exit For
         Next
         AITurnSequence = 3
         ' CInt throws if a die button holds non-numeric text.
-        capture1 = CInt(ButtonDie1.Text) + CInt(ButtonDie2.Text)
+        diceSum = CInt(ButtonDie1.Text) + CInt(ButtonDie2.Text)
 
-        ' iii and value1 hold the two single dice, used as fallback divisors.
-        iii = ButtonDie1.Text
-        value1 = ButtonDie2.Text
+        ' die1 and die2 hold the two single dice, used as fallback divisors.
+        die1 = ButtonDie1.Text
+        die2 = ButtonDie2.Text
         ' Three or more tiles are needed for three distinct draws. Each inner loop redraws until
         ' its index differs from every one drawn before it.
-        If found > 2 Then
+        If tileCount > 2 Then
 
-            value2 = 0
-            value3 = 0
-            ' Each stage makes at most AIDifficulty + 1 attempts. value3 > AIDifficulty marks a
+            tileSum = 0
+            attempts = 0
+            ' Each stage makes at most AIDifficulty + 1 attempts. attempts > AIDifficulty marks a
             ' failed stage and starts the next, looser one. With dice 4 and 2, this first stage
             ' needs three tiles summing to a multiple of 18.
             Do
-                Tags(0) = GetRandomNumber(0, found - 1, False)
+                picks(0) = GetRandomNumber(0, tileCount - 1, False)
                 Do
-                    Tags(1) = GetRandomNumber(0, found - 1, False)
+                    picks(1) = GetRandomNumber(0, tileCount - 1, False)
                     Do
-                        Tags(2) = GetRandomNumber(0, found - 1, False)
-                    Loop While Tags(2) = Tags(1) Or Tags(2) = Tags(0)
-                Loop While Tags(1) = Tags(0)
-                value3 = value3 + 1
-                value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1))) + TileValueByTag(TilesRemaining(Tags(2)))
-            Loop Until value2 Mod (capture1 * 3) = 0 Or value3 > AIDifficulty
+                        picks(2) = GetRandomNumber(0, tileCount - 1, False)
+                    Loop While picks(2) = picks(1) Or picks(2) = picks(0)
+                Loop While picks(1) = picks(0)
+                attempts = attempts + 1
+                tileSum = TileValueByTag(TilesRemaining(picks(0))) + TileValueByTag(TilesRemaining(picks(1))) + TileValueByTag(TilesRemaining(picks(2)))
+            Loop Until tileSum Mod (diceSum * 3) = 0 Or attempts > AIDifficulty
             ' Second stage: three tiles summing to a multiple of twice the dice sum.
-            If value3 > AIDifficulty Then
-                Tags(0) = -1
-                Tags(1) = -1
-                Tags(2) = -1
-                value2 = 0
-                value3 = 0
+            If attempts > AIDifficulty Then
+                picks(0) = -1
+                picks(1) = -1
+                picks(2) = -1
+                tileSum = 0
+                attempts = 0
                 Do
-                    Tags(0) = GetRandomNumber(0, found - 1, False)
+                    picks(0) = GetRandomNumber(0, tileCount - 1, False)
                     Do
-                        Tags(1) = GetRandomNumber(0, found - 1, False)
+                        picks(1) = GetRandomNumber(0, tileCount - 1, False)
                         Do
-                            Tags(2) = GetRandomNumber(0, found - 1, False)
-                        Loop While Tags(2) = Tags(1) Or Tags(2) = Tags(0)
-                    Loop While Tags(1) = Tags(0)
-                    value3 = value3 + 1
-                    value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1))) + TileValueByTag(TilesRemaining(Tags(2)))
-                Loop Until value2 Mod (capture1 * 2) = 0 Or value3 > AIDifficulty
+                            picks(2) = GetRandomNumber(0, tileCount - 1, False)
+                        Loop While picks(2) = picks(1) Or picks(2) = picks(0)
+                    Loop While picks(1) = picks(0)
+                    attempts = attempts + 1
+                    tileSum = TileValueByTag(TilesRemaining(picks(0))) + TileValueByTag(TilesRemaining(picks(1))) + TileValueByTag(TilesRemaining(picks(2)))
+                Loop Until tileSum Mod (diceSum * 2) = 0 Or attempts > AIDifficulty
             End If
 
             ' Third stage: two tiles, same target as the second stage.
-            If value3 > AIDifficulty Then
-                Tags(0) = -1
-                Tags(1) = -1
-                Tags(2) = -1
-                value2 = 0
-                value3 = 0
+            If attempts > AIDifficulty Then
+                picks(0) = -1
+                picks(1) = -1
+                picks(2) = -1
+                tileSum = 0
+                attempts = 0
                 Do
-                    Tags(0) = GetRandomNumber(0, found - 1, False)
+                    picks(0) = GetRandomNumber(0, tileCount - 1, False)
                     Do
-                        Tags(1) = GetRandomNumber(0, found - 1, False)
-                    Loop While Tags(1) = Tags(0)
-                    value3 = value3 + 1
-                    value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1)))
-                Loop Until value2 Mod (capture1 * 2) = 0 Or value3 > AIDifficulty
+                        picks(1) = GetRandomNumber(0, tileCount - 1, False)
+                    Loop While picks(1) = picks(0)
+                    attempts = attempts + 1
+                    tileSum = TileValueByTag(TilesRemaining(picks(0))) + TileValueByTag(TilesRemaining(picks(1)))
+                Loop Until tileSum Mod (diceSum * 2) = 0 Or attempts > AIDifficulty
             End If
 
             ' Fourth stage: three tiles summing to any multiple of the dice sum.
-            If value3 > AIDifficulty Then
-                Tags(0) = -1
-                Tags(1) = -1
-                Tags(2) = -1
-                value2 = 0
-                value3 = 0
+            If attempts > AIDifficulty Then
+                picks(0) = -1
+                picks(1) = -1
+                picks(2) = -1
+                tileSum = 0
+                attempts = 0
                 Do
-                    Tags(0) = GetRandomNumber(0, found - 1, False)
+                    picks(0) = GetRandomNumber(0, tileCount - 1, False)
                     Do
-                        Tags(1) = GetRandomNumber(0, found - 1, False)
+                        picks(1) = GetRandomNumber(0, tileCount - 1, False)
                         Do
-                            Tags(2) = GetRandomNumber(0, found - 1, False)
-                        Loop While Tags(2) = Tags(1) Or Tags(2) = Tags(0)
-                    Loop While Tags(1) = Tags(0)
-                    value3 = value3 + 1
-                    value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1))) + TileValueByTag(TilesRemaining(Tags(2)))
-                Loop Until value2 Mod capture1 = 0 Or value3 > AIDifficulty
+                            picks(2) = GetRandomNumber(0, tileCount - 1, False)
+                        Loop While picks(2) = picks(1) Or picks(2) = picks(0)
+                    Loop While picks(1) = picks(0)
+                    attempts = attempts + 1
+                    tileSum = TileValueByTag(TilesRemaining(picks(0))) + TileValueByTag(TilesRemaining(picks(1))) + TileValueByTag(TilesRemaining(picks(2)))
+                Loop Until tileSum Mod diceSum = 0 Or attempts > AIDifficulty
             End If
 
-            If value3 > AIDifficulty Then
-                Tags(0) = -1
-                Tags(1) = -1
-                Tags(2) = -1
-                value2 = 0
-                value3 = 0
+            If attempts > AIDifficulty Then
+                picks(0) = -1
+                picks(1) = -1
+                picks(2) = -1
+                tileSum = 0
+                attempts = 0
                 ' Try the larger die first. Equal dice give the same divisor either way.
-                If iii > value1 Then capture2 = iii Else capture2 = value1
+                If die1 > die2 Then dieDivisor = die1 Else dieDivisor = die2
                 Do
-                    Tags(0) = GetRandomNumber(0, found - 1, False)
+                    picks(0) = GetRandomNumber(0, tileCount - 1, False)
                     Do
-                        Tags(1) = GetRandomNumber(0, found - 1, False)
+                        picks(1) = GetRandomNumber(0, tileCount - 1, False)
                         Do
-                            Tags(2) = GetRandomNumber(0, found - 1, False)
-                        Loop While Tags(2) = Tags(1) Or Tags(2) = Tags(0)
-                    Loop While Tags(1) = Tags(0)
-                    value3 = value3 + 1
-                    value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1))) + TileValueByTag(TilesRemaining(Tags(2)))
-                Loop Until value2 Mod capture2 = 0 Or value3 > AIDifficulty
+                            picks(2) = GetRandomNumber(0, tileCount - 1, False)
+                        Loop While picks(2) = picks(1) Or picks(2) = picks(0)
+                    Loop While picks(1) = picks(0)
+                    attempts = attempts + 1
+                    tileSum = TileValueByTag(TilesRemaining(picks(0))) + TileValueByTag(TilesRemaining(picks(1))) + TileValueByTag(TilesRemaining(picks(2)))
+                Loop Until tileSum Mod dieDivisor = 0 Or attempts > AIDifficulty
 
-                If value3 > AIDifficulty Then
-                    Tags(0) = -1
-                    Tags(1) = -1
-                    Tags(2) = -1
-                    value2 = 0
-                    value3 = 0
+                If attempts > AIDifficulty Then
+                    picks(0) = -1
+                    picks(1) = -1
+                    picks(2) = -1
+                    tileSum = 0
+                    attempts = 0
                     ' Retry with the other die. With doubles, this repeats the same divisor.
-                    If capture2 = iii Then capture2 = value1 Else capture2 = iii
+                    If dieDivisor = die1 Then dieDivisor = die2 Else dieDivisor = die1
                     Do
-                        Tags(0) = GetRandomNumber(0, found - 1, False)
+                        picks(0) = GetRandomNumber(0, tileCount - 1, False)
                         Do
-                            Tags(1) = GetRandomNumber(0, found - 1, False)
+                            picks(1) = GetRandomNumber(0, tileCount - 1, False)
                             Do
-                                Tags(2) = GetRandomNumber(0, found - 1, False)
-                            Loop While Tags(2) = Tags(1) Or Tags(2) = Tags(0)
-                        Loop While Tags(1) = Tags(0)
-                        value3 = value3 + 1
-                        value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1))) + TileValueByTag(TilesRemaining(Tags(2)))
-                    Loop Until value2 Mod capture2 = 0 Or value3 > AIDifficulty
+                                picks(2) = GetRandomNumber(0, tileCount - 1, False)
+                            Loop While picks(2) = picks(1) Or picks(2) = picks(0)
+                        Loop While picks(1) = picks(0)
+                        attempts = attempts + 1
+                        tileSum = TileValueByTag(TilesRemaining(picks(0))) + TileValueByTag(TilesRemaining(picks(1))) + TileValueByTag(TilesRemaining(picks(2)))
+                    Loop Until tileSum Mod dieDivisor = 0 Or attempts > AIDifficulty
                 End If
             End If
 
             ' Then two tiles against the dice sum, then against each single die.
-            If value3 > AIDifficulty Then
-                Tags(0) = -1
-                Tags(1) = -1
-                Tags(2) = -1
-                value2 = 0
-                value3 = 0
+            If attempts > AIDifficulty Then
+                picks(0) = -1
+                picks(1) = -1
+                picks(2) = -1
+                tileSum = 0
+                attempts = 0
                 Do
-                    Tags(0) = GetRandomNumber(0, found - 1, False)
+                    picks(0) = GetRandomNumber(0, tileCount - 1, False)
                     Do
-                        Tags(1) = GetRandomNumber(0, found - 1, False)
-                    Loop While Tags(1) = Tags(0)
-                    value3 = value3 + 1
-                    value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1)))
-                Loop Until value2 Mod capture1 = 0 Or value3 > AIDifficulty
+                        picks(1) = GetRandomNumber(0, tileCount - 1, False)
+                    Loop While picks(1) = picks(0)
+                    attempts = attempts + 1
+                    tileSum = TileValueByTag(TilesRemaining(picks(0))) + TileValueByTag(TilesRemaining(picks(1)))
+                Loop Until tileSum Mod diceSum = 0 Or attempts > AIDifficulty
             End If
 
-            If value3 > AIDifficulty Then
-                Tags(0) = -1
-                Tags(1) = -1
-                Tags(2) = -1
-                value2 = 0
-                value3 = 0
-                If iii > value1 Then capture2 = iii Else capture2 = value1
+            If attempts > AIDifficulty Then
+                picks(0) = -1
+                picks(1) = -1
+                picks(2) = -1
+                tileSum = 0
+                attempts = 0
+                If die1 > die2 Then dieDivisor = die1 Else dieDivisor = die2
                 Do
-                    Tags(0) = GetRandomNumber(0, found - 1, False)
+                    picks(0) = GetRandomNumber(0, tileCount - 1, False)
                     Do
-                        Tags(1) = GetRandomNumber(0, found - 1, False)
-                    Loop While Tags(1) = Tags(0)
-                    value3 = value3 + 1
-                    value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1)))
-                Loop Until value2 Mod capture2 = 0 Or value3 > AIDifficulty
-                If value3 > AIDifficulty Then
-                    Tags(0) = -1
-                    Tags(1) = -1
-                    Tags(2) = -1
-                    value2 = 0
-                    value3 = 0
-                    If capture2 = iii Then capture2 = value1 Else capture2 = iii
+                        picks(1) = GetRandomNumber(0, tileCount - 1, False)
+                    Loop While picks(1) = picks(0)
+                    attempts = attempts + 1
+                    tileSum = TileValueByTag(TilesRemaining(picks(0))) + TileValueByTag(TilesRemaining(picks(1)))
+                Loop Until tileSum Mod dieDivisor = 0 Or attempts > AIDifficulty
+                If attempts > AIDifficulty Then
+                    picks(0) = -1
+                    picks(1) = -1
+                    picks(2) = -1
+                    tileSum = 0
+                    attempts = 0
+                    If dieDivisor = die1 Then dieDivisor = die2 Else dieDivisor = die1
                     Do
-                        Tags(0) = GetRandomNumber(0, found - 1, False)
+                        picks(0) = GetRandomNumber(0, tileCount - 1, False)
                         Do
-                            Tags(1) = GetRandomNumber(0, found - 1, False)
-                        Loop While Tags(1) = Tags(0)
-                        value3 = value3 + 1
-                        value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1)))
-                    Loop Until value2 Mod capture2 = 0 Or value3 > AIDifficulty
-                    If value3 > AIDifficulty Then
-                        Tags(0) = -1
-                        Tags(1) = -1
-                        Tags(2) = -1
-                        value2 = 0
-                        value3 = 0
+                            picks(1) = GetRandomNumber(0, tileCount - 1, False)
+                        Loop While picks(1) = picks(0)
+                        attempts = attempts + 1
+                        tileSum = TileValueByTag(TilesRemaining(picks(0))) + TileValueByTag(TilesRemaining(picks(1)))
+                    Loop Until tileSum Mod dieDivisor = 0 Or attempts > AIDifficulty
+                    If attempts > AIDifficulty Then
+                        picks(0) = -1
+                        picks(1) = -1
+                        picks(2) = -1
+                        tileSum = 0
+                        attempts = 0
                         ' Last resort: one tile divisible by the dice sum or by either die.
                         Do
-                            Tags(0) = GetRandomNumber(0, found - 1, False)
-                            value3 = value3 + 1
-                            value2 = TileValueByTag(TilesRemaining(Tags(0)))
-                        Loop Until value2 Mod capture1 = 0 Or value2 Mod iii = 0 Or value2 Mod value1 = 0 Or value3 > AIDifficulty
-                        If value3 > AIDifficulty Then
-                            Tags(0) = -1
-                            Tags(1) = -1
-                            Tags(2) = -1
-                            tiles = False
+                            picks(0) = GetRandomNumber(0, tileCount - 1, False)
+                            attempts = attempts + 1
+                            tileSum = TileValueByTag(TilesRemaining(picks(0)))
+                        Loop Until tileSum Mod diceSum = 0 Or tileSum Mod die1 = 0 Or tileSum Mod die2 = 0 Or attempts > AIDifficulty
+                        If attempts > AIDifficulty Then
+                            picks(0) = -1
+                            picks(1) = -1
+                            picks(2) = -1
+                            tilesFound = False
                         Else
-                            tiles = True
+                            tilesFound = True
                         End If
                     Else
-                        tiles = True
+                        tilesFound = True
                     End If
                 Else
-                    tiles = True
+                    tilesFound = True
                 End If
             Else
-                tiles = True
+                tilesFound = True
             End If
         Else
             ' With fewer than three tiles, there is no random search. Two tiles are tested
             ' together, and otherwise only index 0 is tested.
-            Tags(0) = 0
-            Tags(1) = -1
-            Tags(2) = -1
+            picks(0) = 0
+            picks(1) = -1
+            picks(2) = -1
 
-            If found = 2 Then
-                Tags(1) = 1
-                value2 = TileValueByTag(TilesRemaining(Tags(0))) + TileValueByTag(TilesRemaining(Tags(1)))
-                If value2 Mod capture1 = 0 Or value2 Mod iii = 0 Or value2 Mod value1 = 0 Then
-                    tiles = True
+            If tileCount = 2 Then
+                picks(1) = 1
+                tileSum = TileValueByTag(TilesRemaining(picks(0))) + TileValueByTag(TilesRemaining(picks(1)))
+                If tileSum Mod diceSum = 0 Or tileSum Mod die1 = 0 Or tileSum Mod die2 = 0 Then
+                    tilesFound = True
                 End If
             Else
-                value2 = TileValueByTag(TilesRemaining(Tags(0)))
-                If value2 Mod capture1 = 0 Or value2 Mod iii = 0 Or value2 Mod value1 = 0 Then
-                    tiles = True
+                tileSum = TileValueByTag(TilesRemaining(picks(0)))
+                If tileSum Mod diceSum = 0 Or tileSum Mod die1 = 0 Or tileSum Mod die2 = 0 Then
+                    tilesFound = True
                 End If
             End If
         End If
 
-        ' Tags hold indices into TilesRemaining, and -1 marks an unused slot. The counters are
+        ' picks hold indices into TilesRemaining, and -1 marks an unused slot. The counters are
         ' zeroed before ChooseTile builds the selection. A rejected capture is penalised the same
         ' as finding no tiles.
-        If tiles = True Then
+        If tilesFound = True Then
 
             AmountSelected = 0 : TilesSelected = 0
-            ChooseTile(TilesRemaining(Tags(0)))
-            If Tags(1) > -1 Then ChooseTile(TilesRemaining(Tags(1)))
-            If Tags(2) > -1 Then ChooseTile(TilesRemaining(Tags(2)))
-            If TryCapture(True) = False Then tileSkip = True
+            ChooseTile(TilesRemaining(picks(0)))
+            If picks(1) > -1 Then ChooseTile(TilesRemaining(picks(1)))
+            If picks(2) > -1 Then ChooseTile(TilesRemaining(picks(2)))
+            If TryCapture(True) = False Then mustSkip = True
             ClearSelectedTiles()
         Else
-            tileSkip = True
+            mustSkip = True
         End If
 
 
         'skip tiles
-        If tileSkip = True Then
-            capture1 = CInt(ButtonDie1.Text) + CInt(ButtonDie2.Text)
+        If mustSkip = True Then
+            Dim penalty As Int32 = CInt(ButtonDie1.Text) + CInt(ButtonDie2.Text)
             ' The single-line If makes both the increment and the multiply conditional. For
             ' example, dice 5 + 3 with NumRolls 1 gives NumRolls 2 and a penalty of 16. With
             ' NumRolls -1 the penalty is just the dice sum, 8.
-            If NumRolls > -1 Then NumRolls = NumRolls + 1 : capture1 = capture1 * NumRolls
-            Player(Turn).Score = Player(Turn).Score - capture1
-            ' 0 - capture1 shows the penalty as a negative number.
-            If NetworkGameActive = False Then TextBoxMsg.AppendText(Player(Turn).Name & ": skipped turn, " & 0 - capture1 & " points" & Chr(13) & Chr(10))
+            If NumRolls > -1 Then NumRolls = NumRolls + 1 : penalty = penalty * NumRolls
+            Player(Turn).Score = Player(Turn).Score - penalty
+            ' 0 - penalty shows the penalty as a negative number.
+            If NetworkGameActive = False Then TextBoxMsg.AppendText(Player(Turn).Name & ": skipped turn, " & 0 - penalty & " points" & Chr(13) & Chr(10))
             ' Labels exist only for seats 0 to 7. For any other Turn, the score changes but
             ' nothing is shown.
             Select Case Turn
                 Case 0
                     LabelScore0.Text = Player(Turn).Score
-                    LabelPlayer0.Tag = "skipped turn, " & 0 - capture1 & " points"
+                    LabelPlayer0.Tag = "skipped turn, " & 0 - penalty & " points"
                 Case 1
                     LabelScore1.Text = Player(Turn).Score
-                    LabelPlayer1.Tag = "skipped turn, " & 0 - capture1 & " points"
+                    LabelPlayer1.Tag = "skipped turn, " & 0 - penalty & " points"
                 Case 2
                     LabelScore2.Text = Player(Turn).Score
-                    LabelPlayer2.Tag = "skipped turn, " & 0 - capture1 & " points"
+                    LabelPlayer2.Tag = "skipped turn, " & 0 - penalty & " points"
                 Case 3
                     LabelScore3.Text = Player(Turn).Score
-                    LabelPlayer3.Tag = "skipped turn, " & 0 - capture1 & " points"
+                    LabelPlayer3.Tag = "skipped turn, " & 0 - penalty & " points"
                 Case 4
                     LabelScore4.Text = Player(Turn).Score
-                    LabelPlayer4.Tag = "skipped turn, " & 0 - capture1 & " points"
+                    LabelPlayer4.Tag = "skipped turn, " & 0 - penalty & " points"
                 Case 5
                     LabelScore5.Text = Player(Turn).Score
-                    LabelPlayer5.Tag = "skipped turn, " & 0 - capture1 & " points"
+                    LabelPlayer5.Tag = "skipped turn, " & 0 - penalty & " points"
                 Case 6
                     LabelScore6.Text = Player(Turn).Score
-                    LabelPlayer6.Tag = "skipped turn, " & 0 - capture1 & " points"
+                    LabelPlayer6.Tag = "skipped turn, " & 0 - penalty & " points"
                 Case 7
                     LabelScore7.Text = Player(Turn).Score
-                    LabelPlayer7.Tag = "skipped turn, " & 0 - capture1 & " points"
+                    LabelPlayer7.Tag = "skipped turn, " & 0 - penalty & " points"
             End Select
             NewRoll = True
             Turn = Turn + 1

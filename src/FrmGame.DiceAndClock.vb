@@ -44,19 +44,18 @@ Partial Public Class FrmGame
 
     Private Sub TimerGame_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerGame.Tick
         'the game clock
-        Dim Min As Integer = 0
-        Dim Sec As Integer = 0
+        Dim Seconds As Integer = 0
+        Dim Minutes As Integer = 0
 
         If GameState <> Stopped Then 'not paused
             GameTime = GameTime + 1
-            ' Min holds the seconds within the minute and Sec the whole minutes, so a GameTime of
-            ' 125 shows as 2:05.
-            Min = GameTime Mod 60
-            Sec = GameTime \ 60
-            If Min < 10 Then
-                LabelGameTime.Text = Sec & ":0" & Min
+            ' A GameTime of 125 shows as 2:05.
+            Seconds = GameTime Mod 60
+            Minutes = GameTime \ 60
+            If Seconds < 10 Then
+                LabelGameTime.Text = Minutes & ":0" & Seconds
             Else
-                LabelGameTime.Text = Sec & ":" & Min
+                LabelGameTime.Text = Minutes & ":" & Seconds
             End If
             If HoverWait > 0 Then
                 HoverWait = HoverWait - 1
@@ -65,7 +64,7 @@ Partial Public Class FrmGame
             End If
             If AITurn Then 'AI stuff
                 ' The AI moves only on ticks where the seconds part is even.
-                If Min Mod 2 = 0 Then
+                If Seconds Mod 2 = 0 Then
                     AITurn = False
                     AITiles()
                 End If

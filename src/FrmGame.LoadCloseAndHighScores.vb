@@ -308,7 +308,7 @@ Partial Public Class FrmGame
         Next i
 
         ' Saves even when nothing changed.
-        Call SaveHighScoresG()
+        Call SaveHighScores()
 
         Return result
     End Function

@@ -15,7 +15,7 @@ Partial Public Class FrmGame
                 If Not Hosting Then
                     If GameState = Waiting Then
                         If ReadPlayerIndex(Strings.Left(Msg, 1)) = -1 Then Exit Select
-                        Dim Dice As Integer = 0
+                        Dim ScoresLength As Integer = 0
                         Turn = CInt(Strings.Left(Msg, 1))
                         If Mid(Msg, 2, 1) = "F" Then
                             NewRoll = False
@@ -25,9 +25,9 @@ Partial Public Class FrmGame
                         NumRolls = CInt(Mid(Msg, 3, 2))
                         ButtonDie1.Text = Trim(Mid(Msg, 5, 1))
                         ButtonDie2.Text = Trim(Mid(Msg, 6, 1))
-                        Dice = CInt(Mid(Msg, 7, 3))
-                        ApplyScores(Mid(Msg, 10, Dice))
-                        SyncGameBoard(Mid(Msg, 10 + Dice))
+                        ScoresLength = CInt(Mid(Msg, 7, 3))
+                        ApplyScores(Mid(Msg, 10, ScoresLength))
+                        SyncGameBoard(Mid(Msg, 10 + ScoresLength))
 
                         GameState = RollDice
                         LabelRound.Text = "Round " & Round & " - " & Player(Turn).Name & "'s Turn"
@@ -50,7 +50,7 @@ Partial Public Class FrmGame
                     Dim Scores As String = ""
                     Dim Length As Integer = 0
                     Dim NetMess As String = ""
-                    Scores = SendScores()
+                    Scores = FormatScores()
                     Length = Len(Scores)
                     NetMess = Turn
                     If NewRoll = False Then
@@ -79,7 +79,7 @@ Partial Public Class FrmGame
                 End If
             Case "Turn"
                 If ReadPlayerIndex(Strings.Left(Msg, 1)) = -1 Then Exit Select
-                Dim Dice As Integer = 0
+                Dim ScoresLength As Integer = 0
                 Turn = CInt(Strings.Left(Msg, 1))
                 If Mid(Msg, 2, 1) = "F" Then
                     NewRoll = False
@@ -87,8 +87,8 @@ Partial Public Class FrmGame
                     NewRoll = True
                 End If
                 NumRolls = CInt(Mid(Msg, 3, 2))
-                Dice = CInt(Mid(Msg, 5, 3))
-                ApplyScores(Mid(Msg, 8, Dice))
+                ScoresLength = CInt(Mid(Msg, 5, 3))
+                ApplyScores(Mid(Msg, 8, ScoresLength))
                 GameState = RollDice
                 LabelRound.Text = "Round " & Round & " - " & Player(Turn).Name & "'s Turn"
                 Button1.Text = "Start Turn"
@@ -116,7 +116,7 @@ Partial Public Class FrmGame
                             Dim Scores As String = ""
                             Dim Length As Integer = 0
                             Dim NetMess As String = ""
-                            Scores = SendScores()
+                            Scores = FormatScores()
                             Length = Len(Scores)
                             NetMess = Turn
                             If NewRoll = False Then
@@ -217,7 +217,7 @@ Partial Public Class FrmGame
                     Dim Scores As String = ""
                     Dim Length As Integer = 0
                     Dim NetMess As String = ""
-                    Scores = SendScores()
+                    Scores = FormatScores()
                     Length = Len(Scores)
                     NetMess = Turn
                     If NewRoll = False Then
@@ -337,7 +337,7 @@ Partial Public Class FrmGame
                         Dim Scores As String = ""
                         Dim Length As Integer = 0
                         Dim NetMess As String = ""
-                        Scores = SendScores()
+                        Scores = FormatScores()
                         Length = Len(Scores)
                         NetMess = Turn
                         If NewRoll = False Then
@@ -392,14 +392,14 @@ Partial Public Class FrmGame
                 ClearSelectedTiles()
                 UpdateTime = 0
             Case "Game Over"
-                Dim TheScores As Integer = 0
+                Dim ScoresLength As Integer = 0
                 Dim WinningIndex As Integer
-                TheScores = CInt(Mid(Msg, 1, 3))
-                ApplyScores(Mid(Msg, 4, TheScores))
+                ScoresLength = CInt(Mid(Msg, 1, 3))
+                ApplyScores(Mid(Msg, 4, ScoresLength))
                 For i As Integer = 0 To NumPlayers - 1
                     AddChatMessage(999, Player(i).Name + " scored " + Player(i).Score.ToString)
                 Next i
-                AddChatMessage(999, Mid(Msg, TheScores + 4))
+                AddChatMessage(999, Mid(Msg, ScoresLength + 4))
                 EndRound()
                 WinningIndex = CheckforWinner(True)
                 WinnerOfGame = WinningIndex
@@ -456,7 +456,7 @@ Partial Public Class FrmGame
         UpdateScore(-1, "")
     End Sub
 
-    Private Function SendScores() As String
+    Private Function FormatScores() As String
         Dim Scores As String = ""
         Dim i As Integer = 0
         Scores = Player(0).Score

@@ -68,7 +68,7 @@ Partial Public Class FrmGame
 
             Case 981 'Updates game state
                 If Not Hosting Then
-                    Call Updategamestate(Message)
+                    Call UpdateGameState(Message)
                 End If
 
             Case 982 'Player is ready or not

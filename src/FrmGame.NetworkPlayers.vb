@@ -120,7 +120,7 @@ Partial Public Class FrmGame
 
     End Sub
 
-    Private Sub Updategamestate(ByVal gs As Integer)
+    Private Sub UpdateGameState(ByVal gs As Integer)
         Select Case gs
 
             Case Stopped
@@ -404,7 +404,7 @@ Partial Public Class FrmGame
 
                     ' Updates turn
                     Button1.Text = "Start Turn"
-                    ' GameState is set directly here, not through Updategamestate, so score label
+                    ' GameState is set directly here, not through UpdateGameState, so score label
                     ' visibility and the 6-to-Waiting sound are not applied.
                     GameState = RollDice
                     LabelRound.Text = "Round " & Round & " - " & Player(Turn).Name & "'s Turn"
@@ -420,11 +420,11 @@ Partial Public Class FrmGame
 
                     ' Updates Screens
                     Dim ScoreString As String = ""
-                    Dim ScoreStringPos As Integer = 0
+                    Dim ScoreStringLength As Integer = 0
                     Dim MasterString As String = ""
 
-                    ScoreString = SendScores()
-                    ScoreStringPos = Len(ScoreString)
+                    ScoreString = FormatScores()
+                    ScoreStringLength = Len(ScoreString)
 
                     ' Adds in info to start the game
                     MasterString = Turn
@@ -451,12 +451,12 @@ Partial Public Class FrmGame
                     End If
 
                     ' The three-digit width holds only for a ScoreString of up to 999 characters.
-                    If ScoreStringPos < 10 Then
-                        MasterString = MasterString & "00" & ScoreStringPos
-                    ElseIf ScoreStringPos < 100 Then
-                        MasterString = MasterString & "0" & ScoreStringPos
+                    If ScoreStringLength < 10 Then
+                        MasterString = MasterString & "00" & ScoreStringLength
+                    ElseIf ScoreStringLength < 100 Then
+                        MasterString = MasterString & "0" & ScoreStringLength
                     Else
-                        MasterString = MasterString & ScoreStringPos
+                        MasterString = MasterString & ScoreStringLength
                     End If
 
                     MasterString = MasterString & ScoreString

@@ -357,7 +357,7 @@ Partial Public Class FrmGame
                 ' of scores give "2T03045" followed by the scores. The fixed widths hold only
                 ' while Turn is one digit, NumRolls is below 100 and the score text is under 1000
                 ' characters.
-                SendMessage = SendScores()
+                SendMessage = FormatScores()
                 lenSendMessage = Len(SendMessage)
                 StrMessage = CStr(Turn)
                 ' NewRoll was set True earlier in this method, so this always writes "T" here.
@@ -384,7 +384,7 @@ Partial Public Class FrmGame
                 MyNetworkGame.SendMessage(950, StrMessage)
             Else
                 ' Clients do not choose a turn here and wait for the host's message.
-                Updategamestate(Waiting)
+                UpdateGameState(Waiting)
                 GameState = Waiting
                 Button1.Text = "Waiting"
             End If

@@ -235,7 +235,7 @@ Partial Public Class FrmGame
     ''' Only players who pass the HighScoreUser test below are marked as the user at this machine. A
     ''' GameType outside the four cases keeps "Solo" with HighScoreUser False.
     ''' </summary>
-    Private Sub OnlineScores(ByVal pID As Integer, Optional ByVal AlternateHSB As Boolean = False)
+    Private Sub OnlineScores(ByVal Winner As Integer, Optional ByVal AlternateHSB As Boolean = False)
 
         Dim ChallengeGame As String = "Norm"
         Dim GameTypeStr As String = "Solo"
@@ -253,7 +253,7 @@ Partial Public Class FrmGame
             Case GameTypes.SinglePlayer
                 GameTypeStr = "Singl"
                 ' Against the computer only player 0 is the person at the keyboard.
-                If pID = 0 Then
+                If Winner = 0 Then
                     HighScoreUser = True
                 End If
             Case GameTypes.MultiPlayer
@@ -262,7 +262,7 @@ Partial Public Class FrmGame
             Case GameTypes.MultiPlayerNetwork
                 GameTypeStr = "Multi"
                 ' In a network game each machine marks only its own seat, the one matching MyTurn.
-                If pID = MyTurn Then
+                If Winner = MyTurn Then
                     HighScoreUser = True
                 End If
         End Select
@@ -274,13 +274,13 @@ Partial Public Class FrmGame
             ' lookup.
             If NetworkGameActive = True Then
                 frmOnlineHS.SetupHighScoreForm(True)
-                frmOnlineHS.CheckOnlineHighScores(Player(pID).Name, Player(pID).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
+                frmOnlineHS.CheckOnlineHighScores(Player(Winner).Name, Player(Winner).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
             Else
                 ' Outside a network game, an empty public address closes the form just shown
                 ' without any score lookup.
                 If frmStartup.GetPublicIPAddress <> "" Then
                     frmOnlineHS.SetupHighScoreForm(True)
-                    frmOnlineHS.CheckOnlineHighScores(Player(pID).Name, Player(pID).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
+                    frmOnlineHS.CheckOnlineHighScores(Player(Winner).Name, Player(Winner).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
                 Else
                     frmOnlineHS.Close()
                 End If
@@ -289,11 +289,11 @@ Partial Public Class FrmGame
             frmOnlineHS.Show()
             If NetworkGameActive = True Then
                 frmOnlineHS.SetupHighScoreForm(True)
-                frmOnlineHS.CheckOnlineHighScores(Player(pID).Name, Player(pID).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
+                frmOnlineHS.CheckOnlineHighScores(Player(Winner).Name, Player(Winner).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
             Else
                 If frmStartup.GetPublicIPAddress <> "" Then
                     frmOnlineHS.SetupHighScoreForm(True)
-                    frmOnlineHS.CheckOnlineHighScores(Player(pID).Name, Player(pID).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
+                    frmOnlineHS.CheckOnlineHighScores(Player(Winner).Name, Player(Winner).Score, GameTime, ChallengeGame, GameTypeStr, SoundOn, HighScoreUser)
                 Else
                     frmOnlineHS.Close()
                 End If

@@ -5,22 +5,22 @@ Partial Public Class FrmGame
     ''' Writes the ten high-score entries to pyramid.hs beside the executable and to user settings.
     ''' configme.HI must hold at least ten entries.
     ''' </summary>
-    Public Sub SaveHighScoresG()
+    Public Sub SaveHighScores()
         Try
 
             ' Each line holds score, name, day and time, in that order, joined by ",~ ". Code that
             ' reads the file must split on the same separator. Entry 0 is the first line.
-            Using tmpw As New IO.StreamWriter(My.Application.Info.DirectoryPath & "\pyramid.hs")
+            Using Writer As New IO.StreamWriter(My.Application.Info.DirectoryPath & "\pyramid.hs")
 
-                Dim Loop1 As Integer = 0
-                For Loop1 = 0 To 9
-                    tmpw.WriteLine(configme.HI(Loop1).Score & ",~ " & configme.HI(Loop1).Name & _
-                        ",~ " & configme.HI(Loop1).Day & ",~ " & configme.HI(Loop1).Time)
+                Dim Place As Integer = 0
+                For Place = 0 To 9
+                    Writer.WriteLine(configme.HI(Place).Score & ",~ " & configme.HI(Place).Name & _
+                        ",~ " & configme.HI(Place).Day & ",~ " & configme.HI(Place).Time)
                 Next
-                tmpw.Close()
+                Writer.Close()
 
             End Using
-        Catch err As Exception
+        Catch ex As Exception
         End Try
 
         ' A failure while writing the file is swallowed above, so this settings copy still runs
@@ -116,7 +116,7 @@ Partial Public Class FrmGame
         ButtonNetwork.Text = "Quit Game"
         SizeDialog()
         UpdatePlayers()
-        Updategamestate(RollDice)
+        UpdateGameState(RollDice)
         UpdateScore(-1, "")
         NewGame(True)
     End Sub
@@ -191,7 +191,7 @@ Partial Public Class FrmGame
         ButtonNetwork.Text = "Quit Game"
         SizeDialog()
         UpdatePlayers()
-        Updategamestate(RollDice)
+        UpdateGameState(RollDice)
         UpdateScore(-1, "")
         NewGame(True)
     End Sub
@@ -266,7 +266,7 @@ Partial Public Class FrmGame
         ButtonNetwork.Text = "Quit Game"
         SizeDialog()
         UpdatePlayers()
-        Updategamestate(RollDice)
+        UpdateGameState(RollDice)
         UpdateScore(-1, "")
         NewGame(True)
     End Sub

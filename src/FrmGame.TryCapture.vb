@@ -12,9 +12,7 @@ Partial Public Class FrmGame
         'capture for the current player, then return true. If the capture fails,
         'it returns false.
 
-        Dim Total As Integer = 0 'total of the face-up tiles
-        Dim ptr() As String      'string array to parse text
-        Dim d4, d6, d8 As Integer
+        Dim Divisor As Integer = 0 'the dice sum, or the single die that divides the tile total
 
         ' This limit is checked before the dice are read. Selecting four or more tiles fails even
         ' if their total would divide evenly.
@@ -36,12 +34,12 @@ Partial Public Class FrmGame
             ' The die buttons must hold integer text, because CInt throws on anything else. The
             ' three divisors are tried in a fixed order: the sum, then the higher die, then the
             ' lower die. The first one that divides the total is the one used in the score.
-            Total = CInt(ButtonDie1.Text) + CInt(ButtonDie2.Text)
+            Divisor = CInt(ButtonDie1.Text) + CInt(ButtonDie2.Text)
 
             ' With dice 2 and 4 and a tile total of 12, the sum 6 matches first, so the score uses
             ' 6 x 12 and never 4 x 12. A zero AmountSelected passes this test, since 0 Mod
             ' anything is 0.
-            If AmountSelected Mod Total = 0 Then
+            If AmountSelected Mod Divisor = 0 Then
                 '*******************************************
                 'capture, then stop time and compute the player's score
 
@@ -50,17 +48,17 @@ Partial Public Class FrmGame
                 ' integer division. With dice 3 and 4 (sum 7), a total of 21 and 9 time units
                 ' elapsed, the gain is 7 x 21 - 4 = 143. The penalty is not capped, so a slow
                 ' capture can lower the score.
-                Player(Turn).Score = Player(Turn).Score + Total * AmountSelected - ((StopTime - StartTime) \ 2)
+                Player(Turn).Score = Player(Turn).Score + Divisor * AmountSelected - ((StopTime - StartTime) \ 2)
 
                 'since the player's score has changed, update the elapsed time in
                 'the textbox for score computation (only when NOT in network mode)
                 If NetworkGameActive = False Then
                     ' The breakdown shows only the gain for this capture, not the running score.
-                    TextBoxMsg.AppendText(Player(Turn).Name & ": " & CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
+                    TextBoxMsg.AppendText(Player(Turn).Name & ": " & CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
                 Else
                     ' In a network game, the breakdown goes to the chat box instead of the message
                     ' box.
-                    TextBoxChatMessages.AppendText(Player(Turn).Name & ": " & CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
+                    TextBoxChatMessages.AppendText(Player(Turn).Name & ": " & CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
                 End If
 
                 ' Only turns 0 to 7 have score labels. A Turn outside that range updates the score
@@ -70,28 +68,28 @@ Partial Public Class FrmGame
                         LabelScore0.Text = CStr(Player(Turn).Score)
                         ' The tag holds the same breakdown as the log line, without the player's
                         ' name.
-                        LabelPlayer0.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                        LabelPlayer0.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                     Case 1
                         LabelScore1.Text = CStr(Player(Turn).Score)
-                        LabelPlayer1.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                        LabelPlayer1.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                     Case 2
                         LabelScore2.Text = CStr(Player(Turn).Score)
-                        LabelPlayer2.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                        LabelPlayer2.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                     Case 3
                         LabelScore3.Text = CStr(Player(Turn).Score)
-                        LabelPlayer3.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                        LabelPlayer3.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                     Case 4
                         LabelScore4.Text = CStr(Player(Turn).Score)
-                        LabelPlayer4.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                        LabelPlayer4.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                     Case 5
                         LabelScore5.Text = CStr(Player(Turn).Score)
-                        LabelPlayer5.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                        LabelPlayer5.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                     Case 6
                         LabelScore6.Text = CStr(Player(Turn).Score)
-                        LabelPlayer6.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                        LabelPlayer6.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                     Case 7
                         LabelScore7.Text = CStr(Player(Turn).Score)
-                        LabelPlayer7.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                        LabelPlayer7.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                 End Select
 
                 'reset the number of tiles selected to 0
@@ -153,53 +151,53 @@ Partial Public Class FrmGame
                     ' When both dice show the same value, the first die is taken. That equals the
                     ' sum's half, so this test only matters when the sum itself did not divide the
                     ' total.
-                    Total = CInt(ButtonDie2.Text)
+                    Divisor = CInt(ButtonDie2.Text)
                 Else
-                    Total = CInt(ButtonDie1.Text)
+                    Divisor = CInt(ButtonDie1.Text)
                 End If
 
                 ' This divisor is reached only when the dice sum did not divide the tile total.
-                If AmountSelected Mod Total = 0 Then
+                If AmountSelected Mod Divisor = 0 Then
                     '*******************************************
                     StopTime = GameTime
                     ' This uses the same formula as the sum case, with the higher die as the
                     ' multiplier. For example, dice 2 and 5 with a total of 15 gives 5 x 15 = 75
                     ' before the penalty.
-                    Player(Turn).Score = Player(Turn).Score + Total * AmountSelected - ((StopTime - StartTime) \ 2)
+                    Player(Turn).Score = Player(Turn).Score + Divisor * AmountSelected - ((StopTime - StartTime) \ 2)
 
                     'since the player's score has changed, update the elapsed time in
                     'the textbox for score computation (only when NOT in network mode)
                     If NetworkGameActive = False Then
-                        TextBoxMsg.AppendText(Player(Turn).Name & ": " & CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
+                        TextBoxMsg.AppendText(Player(Turn).Name & ": " & CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
                     Else
-                        TextBoxChatMessages.AppendText(Player(Turn).Name & ": " & CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
+                        TextBoxChatMessages.AppendText(Player(Turn).Name & ": " & CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
                     End If
 
                     Select Case Turn
                         Case 0
                             LabelScore0.Text = CStr(Player(Turn).Score)
-                            LabelPlayer0.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                            LabelPlayer0.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                         Case 1
                             LabelScore1.Text = CStr(Player(Turn).Score)
-                            LabelPlayer1.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                            LabelPlayer1.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                         Case 2
                             LabelScore2.Text = CStr(Player(Turn).Score)
-                            LabelPlayer2.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                            LabelPlayer2.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                         Case 3
                             LabelScore3.Text = CStr(Player(Turn).Score)
-                            LabelPlayer3.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                            LabelPlayer3.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                         Case 4
                             LabelScore4.Text = CStr(Player(Turn).Score)
-                            LabelPlayer4.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                            LabelPlayer4.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                         Case 5
                             LabelScore5.Text = CStr(Player(Turn).Score)
-                            LabelPlayer5.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                            LabelPlayer5.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                         Case 6
                             LabelScore6.Text = CStr(Player(Turn).Score)
-                            LabelPlayer6.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                            LabelPlayer6.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                         Case 7
                             LabelScore7.Text = CStr(Player(Turn).Score)
-                            LabelPlayer7.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                            LabelPlayer7.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                     End Select
 
                     'reset the number of tiles selected to 0
@@ -251,53 +249,53 @@ Partial Public Class FrmGame
                     ' When the dice are equal, this picks the same value that already failed, so
                     ' the test below fails again.
                     If CInt(ButtonDie2.Text) > CInt(ButtonDie1.Text) Then
-                        Total = CInt(ButtonDie1.Text)
+                        Divisor = CInt(ButtonDie1.Text)
                     Else
-                        Total = CInt(ButtonDie2.Text)
+                        Divisor = CInt(ButtonDie2.Text)
                     End If
 
                     ' This is the last divisor tried. If it fails, the attempt is rejected and no
                     ' score changes.
-                    If AmountSelected Mod Total = 0 Then
+                    If AmountSelected Mod Divisor = 0 Then
                         StopTime = GameTime
                         ' Example with the lower die as multiplier: dice 3 and 5, total 12. The
                         ' sum 8 and the higher die 5 both fail, and 3 gives 3 x 12 = 36 before the
                         ' penalty.
-                        Player(Turn).Score = Player(Turn).Score + Total * AmountSelected - ((StopTime - StartTime) \ 2)
+                        Player(Turn).Score = Player(Turn).Score + Divisor * AmountSelected - ((StopTime - StartTime) \ 2)
 
                         'since the player's score has changed, update the elapsed time in
                         'the textbox for score computation (only when NOT in network mode)
                         If NetworkGameActive = False Then
-                            TextBoxMsg.AppendText(Player(Turn).Name & ": " & CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
+                            TextBoxMsg.AppendText(Player(Turn).Name & ": " & CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
                         Else
-                            TextBoxChatMessages.AppendText(Player(Turn).Name & ": " & CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
+                            TextBoxChatMessages.AppendText(Player(Turn).Name & ": " & CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2)) & Environment.NewLine)
                         End If
 
                         Select Case Turn
                             Case 0
                                 LabelScore0.Text = CStr(Player(Turn).Score)
-                                LabelPlayer0.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                                LabelPlayer0.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                             Case 1
                                 LabelScore1.Text = CStr(Player(Turn).Score)
-                                LabelPlayer1.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                                LabelPlayer1.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                             Case 2
                                 LabelScore2.Text = CStr(Player(Turn).Score)
-                                LabelPlayer2.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                                LabelPlayer2.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                             Case 3
                                 LabelScore3.Text = CStr(Player(Turn).Score)
-                                LabelPlayer3.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                                LabelPlayer3.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                             Case 4
                                 LabelScore4.Text = CStr(Player(Turn).Score)
-                                LabelPlayer4.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                                LabelPlayer4.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                             Case 5
                                 LabelScore5.Text = CStr(Player(Turn).Score)
-                                LabelPlayer5.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                                LabelPlayer5.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                             Case 6
                                 LabelScore6.Text = CStr(Player(Turn).Score)
-                                LabelPlayer6.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                                LabelPlayer6.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                             Case 7
                                 LabelScore7.Text = CStr(Player(Turn).Score)
-                                LabelPlayer7.Tag = CStr(Total) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Total * AmountSelected) - ((StopTime - StartTime) \ 2))
+                                LabelPlayer7.Tag = CStr(Divisor) & " x " & CStr(AmountSelected) & " - " & CStr((StopTime - StartTime) \ 2) & " = " & CStr((Divisor * AmountSelected) - ((StopTime - StartTime) \ 2))
                         End Select
 
                         'reset the number of tiles selected to 0

@@ -8,10 +8,9 @@ Partial Public Class FrmGame
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As System.EventArgs) Handles Button1.Click
         Dim tmpTotal As Integer
-        Dim tmpMsg, tmpMsg2, tmpNewScore As String
-        Dim tmpMyNewScore, tmpMyNewScoreLen As Integer
-        Dim tmpMsg_score, tmpMsg_round, tmpMsg_out, tmpMsg_board As String
-        Dim tmpCounter As Integer
+        Dim tmpMsg, tmpNewScore As String
+        Dim tmpMyNewScoreLen As Integer
+        Dim tmpMsg_score, tmpMsg_round, tmpMsg_board As String
 
         ' While the button reads "Capture Tiles", a click always captures, whatever GameState
         ' holds.
@@ -130,7 +129,7 @@ Partial Public Class FrmGame
                             tmpMsg_score = ""
                             tmpMyNewScoreLen = 0
                             tmpMsg_round = ""
-                            tmpMsg_score = SendScores()
+                            tmpMsg_score = FormatScores()
                             tmpMyNewScoreLen = Len(tmpMsg_score)
                             tmpMsg_round = CStr(Turn)
                             If NewRoll = False Then
@@ -225,7 +224,7 @@ Partial Public Class FrmGame
                             tmpMsg_score = ""
                             tmpTotal = 0
                             tmpMsg_round = ""
-                            tmpMsg_score = SendScores()
+                            tmpMsg_score = FormatScores()
                             tmpTotal = Len(tmpMsg_score)
                             tmpMsg_round = CStr(Turn)
                             If NewRoll = False Then
@@ -357,7 +356,7 @@ Partial Public Class FrmGame
                 tmpMsg = ""
                 tmpMsg_len = 0
                 tmpMsg_round = ""
-                tmpMsg = SendScores()
+                tmpMsg = FormatScores()
                 tmpMsg_len = Len(tmpMsg)
                 tmpMsg_round = CStr(Turn)
                 If NewRoll = False Then
@@ -426,7 +425,7 @@ Partial Public Class FrmGame
                     tmpMsg_len = 0
                     tmpMsg_score = ""
                     tmpMsg_round = ""
-                    tmpMsg_score = SendScores()
+                    tmpMsg_score = FormatScores()
                     tmpMsg_len = Len(tmpMsg_score)
                     ' Message 959 holds a three-digit length of the score text, the score text,
                     ' then the winner message. Example: a 42-character score text gives "042" +
@@ -511,11 +510,10 @@ Partial Public Class FrmGame
     ''' <summary>
     ''' Returns the index of the highest score, first multiplying every score in place when
     ''' JustNeedWinner is False. Calling it twice that way multiplies twice. The compare is strict,
-    ''' so ties go to the lowest index. tmpLowPlayer holds that highest-score index; with one player
-    ''' it returns 0.
+    ''' so ties go to the lowest index. With one player it returns 0.
     ''' </summary>
     Private Function CheckforWinner(Optional ByVal JustNeedWinner As Boolean = False) As Integer
-        Dim tmpLowPlayer As Integer = 0
+        Dim Leader As Integer = 0
         Dim y As Integer
 
         If JustNeedWinner = False Then
@@ -534,11 +532,11 @@ Partial Public Class FrmGame
         End If
 
         For y = 1 To NumPlayers - 1
-            If Player(y).Score > Player(tmpLowPlayer).Score Then
-                tmpLowPlayer = y
+            If Player(y).Score > Player(Leader).Score Then
+                Leader = y
             End If
         Next
-        Return tmpLowPlayer
+        Return Leader
     End Function
 
 End Class

@@ -11,7 +11,7 @@ Public Class frmJoin
         objGameClient = GameClient
     End Sub
 
-    Private Sub Connected(ByVal Connected As Boolean, ByVal ErrCode As Microsoft.DirectX.DirectPlay.ResultCode) Handles objGameClient.ConnectionResult
+    Private Sub objGameClient_ConnectionResult(ByVal Connected As Boolean, ByVal ErrCode As Microsoft.DirectX.DirectPlay.ResultCode) Handles objGameClient.ConnectionResult
         ' Only ErrCode decides success; setting DialogResult closes the modal dialog.
         If ErrCode = Microsoft.DirectX.DirectPlay.ResultCode.Success Then
             Me.DialogResult = DialogResult.OK
@@ -51,7 +51,7 @@ Public Class frmJoin
         objGameClient.Connect(SessionInfo.AppDesc, SessionInfo.Host, SessionInfo.device)
     End Sub
 
-    Private Sub form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmJoin_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         'Set up the icon.
         Me.Icon = My.Resources.dralelix

@@ -112,42 +112,41 @@ Public Class frmOnlineHS
     End Sub
 
     Public Sub UpdateLastGameInfo(ByVal Name As String, ByVal Score As Int32, ByVal GameTime As Int32, ByVal GameMode As String, ByVal GameType As String)
-        Dim NormalMode As String = "Normal"
-        Dim SoloMode As String = "Solo"
+        Dim ModeText As String = "Normal"
+        Dim TypeText As String = "Solo"
         Dim NewText As String = ""
 
-        Dim miinutes As Integer = 0
+        Dim minutes As Integer = 0
         Dim seconds As Integer = 0
 
-        miinutes = GameTime \ 60
+        minutes = GameTime \ 60
         seconds = GameTime Mod 60
 
         Select Case GameMode
             Case "Chall"
-                NormalMode = "a Challenge"
+                ModeText = "a Challenge"
             Case "Norm"
-                NormalMode = "a Normal"
+                ModeText = "a Normal"
             Case "Ultim"
-                NormalMode = "an Ultimate"
+                ModeText = "an Ultimate"
         End Select
 
         Select Case GameType
             Case "Solo"
-                SoloMode = "Solo"
+                TypeText = "Solo"
             Case "Singl"
-                SoloMode = "Single Player"
+                TypeText = "Single Player"
             Case "Multi"
-                SoloMode = "Multiplayer"
+                TypeText = "Multiplayer"
         End Select
 
-        NewText = "Using " & miinutes.ToString & " min, " & seconds.ToString & " sec, "
-        NewText = NewText & Name & " scored " & Score.ToString & " in " & NormalMode & " " & SoloMode & " game!"
+        NewText = "Using " & minutes.ToString & " min, " & seconds.ToString & " sec, "
+        NewText = NewText & Name & " scored " & Score.ToString & " in " & ModeText & " " & TypeText & " game!"
 
         LabelGameInfo.Text = NewText
     End Sub
 
     Private Function GenerateURL(ByVal Name As String, ByVal Score As Int32, ByVal GameTime As Int32, ByVal GameMode As String, ByVal GameType As String) As String
-        Dim normaltime As Integer = 0
         Dim Hash As String = ""
         Dim completestring As String = "submitscores.php?"
 

@@ -159,14 +159,14 @@ Public Class frmStartup
 
     Private Sub LoadSettings()
         Dim BlankHS As Boolean = False 'used to decide if we load from file or not
-        Dim Score As Integer = 0
+        Dim Place As Integer = 0
         ''first clear and init our local high scores array
-        For Score = 0 To 9
+        For Place = 0 To 9
             ' Names are cleared first so the catch below can tell whether the file produced a
             ' first entry during this load.
-            HI(Score).Name = ""
+            HI(Place).Name = ""
         Next
-        Score = 0
+        Place = 0
         ' Initialize runs before SetGO and SetNames so those calls fill a fresh options object.
         GameOptions.Initialize()
         ' Setting Value raises the ValueChanged handlers, and NumericUpDown throws if the stored
@@ -213,16 +213,16 @@ Public Class frmStartup
                         NextLine = sr.ReadLine()
                         ' Only the first ten lines fill the table; later lines are still read so
                         ' the loop can reach the end of the file.
-                        If Score < 10 Then
+                        If Place < 10 Then
                             ' Each line holds four fields split on ",~ ": score, name, day and
                             ' time, in the order SaveHighScore writes them.
                             strA = Split(NextLine, ",~ ", 4, CompareMethod.Text)
-                            HI(Score).Score = CInt(strA(0))
-                            HI(Score).Name = strA(1)
-                            HI(Score).Day = CDate(strA(2))
-                            HI(Score).Time = CInt(strA(3))
+                            HI(Place).Score = CInt(strA(0))
+                            HI(Place).Name = strA(1)
+                            HI(Place).Day = CDate(strA(2))
+                            HI(Place).Time = CInt(strA(3))
                         End If
-                        Score = Score + 1
+                        Place = Place + 1
                     Loop Until NextLine Is Nothing
                     sr.Close()
                 End Using
@@ -291,10 +291,10 @@ Public Class frmStartup
         'save high scores to the hs file in app dir, then to settings
         Try
             Using sw As New System.IO.StreamWriter(My.Application.Info.DirectoryPath & "\pyramid.hs")
-                Dim Score As Integer = 0
-                For Score = 0 To 9
-                    sw.WriteLine(HI(Score).Score & ",~ " & HI(Score).Name & ",~ " & _
-                    HI(Score).Day & ",~ " & HI(Score).Time)
+                Dim Place As Integer = 0
+                For Place = 0 To 9
+                    sw.WriteLine(HI(Place).Score & ",~ " & HI(Place).Name & ",~ " & _
+                    HI(Place).Day & ",~ " & HI(Place).Time)
                 Next
                 sw.Close()
             End Using
@@ -555,10 +555,10 @@ Public Class frmStartup
     End Sub
 
     ''' <summary>
-    ''' Returns the host name when Name is True, otherwise the first address DNS lists for that
+    ''' Returns the host name when WantHostName is True, otherwise the first address DNS lists for that
     ''' host; any failure returns an empty string.
     ''' </summary>
-    Private Function GetIPAddress(ByVal Name As Boolean) As String
+    Private Function GetIPAddress(ByVal WantHostName As Boolean) As String
         Dim LocalMachineName As String = ""
         Dim TempIP As String = ""
         Try
@@ -570,7 +570,7 @@ Public Class frmStartup
             TempIP = Net.Dns.GetHostEntry(LocalMachineName).AddressList(0).ToString()
         Catch ex As Exception
         End Try
-        If Name Then
+        If WantHostName Then
             Return LocalMachineName
         Else
             Return TempIP
