@@ -209,11 +209,7 @@ Partial Public Class FrmGame
                         End If
                     End If
                     NewRoll = True
-                    If NumRolls = -1 Then
-                        NumRolls = -1
-                    Else
-                        NumRolls += 1
-                    End If
+                    If NumRolls <> -1 Then NumRolls += 1
                     Dim Scores As String = ""
                     Dim Length As Integer = 0
                     Dim NetMess As String = ""
@@ -377,11 +373,7 @@ Partial Public Class FrmGame
             Case "New Round"
                 SetupBoardFromNetwork(Msg)
                 NewRoll = True
-                If NumRolls = -1 Then
-                    NumRolls = -1
-                Else
-                    NumRolls = 0
-                End If
+                If NumRolls <> -1 Then NumRolls = 0
                 Round += 1
                 GameState = Waiting
                 AmountSelected = 0
@@ -393,7 +385,6 @@ Partial Public Class FrmGame
                 UpdateTime = 0
             Case "Game Over"
                 Dim ScoresLength As Integer = 0
-                Dim WinningIndex As Integer
                 ScoresLength = CInt(Mid(Msg, 1, 3))
                 ApplyScores(Mid(Msg, 4, ScoresLength))
                 For i As Integer = 0 To NumPlayers - 1
@@ -401,8 +392,7 @@ Partial Public Class FrmGame
                 Next i
                 AddChatMessage(999, Mid(Msg, ScoresLength + 4))
                 EndRound()
-                WinningIndex = CheckforWinner(True)
-                WinnerOfGame = WinningIndex
+                WinnerOfGame = CheckforWinner(True)
         End Select
         If WinnerOfGame <> -1 Then
             EndOfGame = True
@@ -444,12 +434,8 @@ Partial Public Class FrmGame
     End Function
 
     Private Sub ApplyScores(ByVal scores As String)
-        Dim temp(9) As String
         Dim i As Integer = 0
-        For i = 0 To 8
-            temp(i) = ""
-        Next i
-        temp = Split(scores, " ", 9, CompareMethod.Text)
+        Dim temp() As String = Split(scores, " ", 9, CompareMethod.Text)
         For i = 0 To Math.Min(NumPlayers, temp.Length) - 1
             Player(i).Score = CInt(temp(i))
         Next i

@@ -2,7 +2,6 @@ Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 
     Private Sub ButtonReady_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonReady8.Click, ButtonReady7.Click, ButtonReady6.Click, ButtonReady5.Click, ButtonReady4.Click, ButtonReady3.Click, ButtonReady2.Click, ButtonReady1.Click
-        Dim i As Int32
 
         If GameState = SettingUp Then 'only allow a game to start while setting up
             ' MyTurn is this peer's 0-based slot, while the ready buttons are numbered from 1, so

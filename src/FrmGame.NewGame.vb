@@ -8,7 +8,6 @@ Partial Public Class FrmGame
     Private Sub TileTotalCheck(Optional ByVal reset As Boolean = False)
 
         Dim Total, Number1, number2, group As Integer
-        Total = 0 : Number1 = 0 : number2 = 0 : group = 0
         ' An empty die counts as 0. The dice are read even when reset is True, so die text must be
         ' empty or a whole number or CInt throws.
         If ButtonDie1.Text = "" Then
@@ -203,11 +202,7 @@ Partial Public Class FrmGame
         Turn = 0
         Round = 1
         ' A NumRolls of -1 is kept across new games; any other value goes back to 0.
-        If NumRolls = -1 Then
-            NumRolls = -1
-        Else
-            NumRolls = 0
-        End If
+        If NumRolls <> -1 Then NumRolls = 0
         NewRoll = True
 
         ' Clears eight score slots whatever NumPlayers is, so Player must hold at least eight

@@ -314,11 +314,7 @@ Partial Public Class FrmGame
         If NumRounds > 1 And Round < NumRounds Then
             NewRoll = True
             ' NumRolls restarts at 0 each round unless it is -1.
-            If NumRolls = -1 Then
-                NumRolls = -1
-            Else
-                NumRolls = 0
-            End If
+            If NumRolls <> -1 Then NumRolls = 0
             Round += 1
             InitializeBoard()
             GameState = RollDice

@@ -21,8 +21,6 @@ Public Class frmOnlineHS
         Dim url As String = "http://vendor.example/getscores.php?"
         Dim scoresdata As String = ""
         Dim eligible As Boolean = False
-        SubmitScoreUrl = ""
-
         SubmitScoreUrl = GenerateURL(Name, Score, GameTime, GameMode, GameType)
 
         UpdateLastGameInfo(Name, Score, GameTime, GameMode, GameType)
@@ -36,8 +34,7 @@ Public Class frmOnlineHS
             If scoresdata <> "" Then
                 Dim leastscore As Int32 = 0
                 Dim score10th As Int32 = 0
-                Dim scoresarray(3) As String
-                scoresarray = Split(scoresdata, "|||", 3, CompareMethod.Text)
+                Dim scoresarray() As String = Split(scoresdata, "|||", 3, CompareMethod.Text)
 
                 If Len(scoresarray(0)) > 0 Then
                     If IsNumeric(scoresarray(0)) Then
@@ -253,8 +250,7 @@ Public Class frmOnlineHS
                 configme.DumpErrorInfo(15, "Submission error: " & ex.ToString())
             End Try
 
-            Dim Results(3) As String
-            Results = Split(webData, "|||", 3, CompareMethod.Text)
+            Dim Results() As String = Split(webData, "|||", 3, CompareMethod.Text)
             If IsNumeric(Results(0)) Then
                 If CInt(Results(0)) = 1 Then
                     Dim size As Integer = 0

@@ -547,11 +547,9 @@ Public Class frmStartup
     End Sub
 
     Private Sub IPAddressToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IPAddressToolStripMenuItem.Click
-        Dim Info As String = ""
         IPSettings()
         ' IPSettings always sets both addresses, so ToString here never runs on Nothing.
-        Info = "Computer Name: " & MyPCName & Environment.NewLine & "IP Address: " & MyIP.ToString & Environment.NewLine & "Public IP Address: " & RouterIP.ToString
-        MessageBox.Show(Info, My.Application.Info.Title, MessageBoxButtons.OK)
+        MessageBox.Show("Computer Name: " & MyPCName & Environment.NewLine & "IP Address: " & MyIP.ToString & Environment.NewLine & "Public IP Address: " & RouterIP.ToString, My.Application.Info.Title, MessageBoxButtons.OK)
     End Sub
 
     ''' <summary>
@@ -600,8 +598,7 @@ Public Class frmStartup
     ''' missing name becomes "NONE".
     ''' </summary>
     Private Sub IPSettings()
-        Dim myIPAddr As String = ""
-        myIPAddr = GetIPAddress(False)
+        Dim myIPAddr As String = GetIPAddress(False)
         If Not myIPAddr = "" Then
             Try
                 MyIP = Net.IPAddress.Parse(myIPAddr)
@@ -611,14 +608,12 @@ Public Class frmStartup
         Else
             MyIP = Net.IPAddress.Loopback
         End If
-        myIPAddr = "" 'also get our local machine name
-        myIPAddr = GetIPAddress(True)
+        myIPAddr = GetIPAddress(True) 'also get our local machine name
         If Not myIPAddr = "" Then
             MyPCName = myIPAddr
         Else
             MyPCName = "NONE"
         End If 'end of machine name function
-        myIPAddr = ""
         myIPAddr = GetPublicIPAddress()
         If Not myIPAddr = "" Then
             Try
