@@ -1,12 +1,6 @@
 Partial Public Class FrmGame
     Inherits System.Windows.Forms.Form
 
-#Region "Multiplayer"
-
-    '--------------------------------------------------------------------'
-    ' Multiplayer
-    '--------------------------------------------------------------------'
-
 #Region "Network Gaming"
 
     Private Sub NetworkGamePlay(ByVal P As Integer, ByVal mType As String, ByVal Msg As String)
@@ -451,8 +445,6 @@ Partial Public Class FrmGame
         Next i
         Return Scores
     End Function
-
-#End Region
 
 #End Region
 

@@ -141,7 +141,7 @@ Partial Public Class FrmGame
                     ButtonReady7.Visible = False
                     ButtonReady8.Visible = False
 
-                    ' Changes 'Health' back to 'Score'
+                    ' Changes 'Ready' back to 'Score'
                     Label3.Text = "Score"
 
                     If SoundOn Then
@@ -347,7 +347,7 @@ Partial Public Class FrmGame
         If p = -1 Then Exit Sub
 
 
-        ' Only if game has already started
+        ' Only while the game is being set up
         If GameState = SettingUp Then
             If Hosting = True Then
                 ' This section is for the Host
@@ -384,7 +384,7 @@ Partial Public Class FrmGame
                 UpdatePlayers()
             End If
         Else
-            ' If game has not started yet, but has Players ready
+            ' Once the game is under way
             Player(p).Ready = False
 
             If Hosting = True Then

@@ -207,7 +207,6 @@ Partial Public Class FrmGame
 
     Public Sub HostNetworkGame(ByVal ChallengeMode As Boolean, ByVal mPC As String, ByVal mIP As System.Net.IPAddress, ByVal rIP As System.Net.IPAddress, Optional ByVal SoundIsOn As Boolean = False)
 
-        'Extend the Base_Form class
         MyNetworkGame = New clsNetworkGameFramework
         'Choose a DirectPlay Service provider. Use Internet TCP/IP
         If Not MyNetworkGame.ChooseServiceProvider Then
@@ -290,7 +289,6 @@ Partial Public Class FrmGame
 
     Public Sub JoinNetworkGame(ByVal mPC As String, ByVal mIP As System.Net.IPAddress, ByVal rIP As System.Net.IPAddress, Optional ByVal SoundIsOn As Boolean = False)
 
-        'Extend the Base_Form class
         MyNetworkGame = New clsNetworkGameFramework
         'Choose a DirectPlay Service provider. Use Internet TCP/IP
         If Not MyNetworkGame.ChooseServiceProvider Then

@@ -302,7 +302,7 @@ Partial Public Class FrmGame
 
     End Sub
 
-#Region "Variable Declarations"
+#Region "Players and Options"
     Public Structure Players
         Dim Name As String
         Dim ID As Integer
