@@ -9,10 +9,9 @@ Partial Public Class FrmGame
     ''' was.
     ''' </summary>
     Private Sub ChooseTile(ByVal tile As String)
-        Dim OldAmount As Integer
         ' The total from before the toggle is kept because the later steps compare it with the new
         ' total to decide whether a tile was added or removed.
-        OldAmount = AmountSelected
+        Dim OldAmount As Integer = AmountSelected
         ' Select Case takes only the first matching Case. If two buttons share a Tag, only the one
         ' listed first can ever toggle. Each button's Tag.ToString is evaluated in turn until a
         ' match is found, so every button before the match needs a Tag. If nothing matches, no

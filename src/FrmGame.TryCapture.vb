@@ -127,7 +127,7 @@ Partial Public Class FrmGame
                 ' turn, the tile-total label and the round caption are left untouched here.
                 If Not RemoveTiles() Then
 
-                    LabelTileTotal.Text = CStr(0)
+                    LabelTileTotal.Text = "0"
                     TileTotalCheck(True)
 
                     ' The turn counter runs from 0 to NumPlayers - 1 and wraps back to 0 after the
@@ -233,7 +233,7 @@ Partial Public Class FrmGame
                     ' turn.
                     If Not RemoveTiles() Then
 
-                        LabelTileTotal.Text = CStr(0)
+                        LabelTileTotal.Text = "0"
                         TileTotalCheck(True)
 
                         Turn += 1
@@ -328,7 +328,7 @@ Partial Public Class FrmGame
 
                         If Not RemoveTiles() Then
 
-                            LabelTileTotal.Text = CStr(0)
+                            LabelTileTotal.Text = "0"
 
                             TileTotalCheck(True)
 

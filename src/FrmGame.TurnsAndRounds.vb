@@ -10,7 +10,7 @@ Partial Public Class FrmGame
         Dim tmpTotal As Integer
         Dim tmpMsg, tmpNewScore As String
         Dim tmpMyNewScoreLen As Integer
-        Dim tmpMsg_score, tmpMsg_round, tmpMsg_board As String
+        Dim tmpMsg_score, tmpMsg_round As String
 
         ' While the button reads "Capture Tiles", a click always captures, whatever GameState
         ' holds.
@@ -23,9 +23,7 @@ Partial Public Class FrmGame
                     ' The host builds the board and sends it with 947 before NewGame(False), so
                     ' every player starts from the same tiles.
                     InitializeBoard()
-                    tmpMsg_board = ""
-                    tmpMsg_board = GetBoardValues()
-                    MyNetworkGame.SendMessage(947, tmpMsg_board)
+                    MyNetworkGame.SendMessage(947, GetBoardValues())
                     NewGame(False)
                 Else
                     ' A client cannot start the game itself; it sends a request to Player(0) and
@@ -126,9 +124,6 @@ Partial Public Class FrmGame
                             ' digits for the length of the score text, then the score text.
                             ' Example: Turn 3, NewRoll True, NumRolls 4 and a 25-character score
                             ' text give "3T04025" followed by the scores.
-                            tmpMsg_score = ""
-                            tmpMyNewScoreLen = 0
-                            tmpMsg_round = ""
                             tmpMsg_score = FormatScores()
                             tmpMyNewScoreLen = Len(tmpMsg_score)
                             tmpMsg_round = CStr(Turn)
@@ -221,9 +216,6 @@ Partial Public Class FrmGame
                                 NewRoll = False
                             End If
                             ' Same 950 layout as in the skip branch above.
-                            tmpMsg_score = ""
-                            tmpTotal = 0
-                            tmpMsg_round = ""
                             tmpMsg_score = FormatScores()
                             tmpTotal = Len(tmpMsg_score)
                             tmpMsg_round = CStr(Turn)
@@ -323,13 +315,12 @@ Partial Public Class FrmGame
             Turn = configme.GetRandomNumber(0, NumPlayers - 1, False)
             LabelRound.Text = "Round " + CStr(Round) + " - " + Player(Turn).Name + "'s Turn"
             AmountSelected = 0
-            LabelTileTotal.Text = CStr(0)
+            LabelTileTotal.Text = "0"
             TileTotalCheck(True)
             TilesSelected = 0
             Button1.Text = "Start Turn"
             ClearSelectedTiles()
             If NetworkGameActive = True Then
-                tmpMsg = ""
                 ' Message 948 lists the tile texts layer by layer, row by row: 7x7, 5x5, 3x3, 2x2
                 ' and the top tile, 88 in all. The receiver relies on this exact order.
                 tmpMsg = Button000.Text + Button001.Text + Button002.Text + Button003.Text + Button004.Text + Button005.Text + Button006.Text + Button010.Text + Button011.Text + Button012.Text + Button013.Text + Button014.Text + Button015.Text + Button016.Text + Button020.Text + Button021.Text + Button022.Text + Button023.Text + Button024.Text + Button025.Text + Button026.Text + Button030.Text + Button031.Text + Button032.Text + Button033.Text + Button034.Text + Button035.Text + Button036.Text + Button040.Text + Button041.Text + Button042.Text + Button043.Text + Button044.Text + Button045.Text + Button046.Text + Button050.Text + Button051.Text + Button052.Text + Button053.Text + Button054.Text + Button055.Text + Button056.Text + Button060.Text + Button061.Text + Button062.Text + Button063.Text + Button064.Text + Button065.Text + Button066.Text
@@ -349,9 +340,6 @@ Partial Public Class FrmGame
                     GameState = Waiting
                 End If
                 ' Same 950 layout as built in Button1_Click.
-                tmpMsg = ""
-                tmpMsg_len = 0
-                tmpMsg_round = ""
                 tmpMsg = FormatScores()
                 tmpMsg_len = Len(tmpMsg)
                 tmpMsg_round = CStr(Turn)
@@ -380,7 +368,7 @@ Partial Public Class FrmGame
         Else
             tmpMsg = ""
             AmountSelected = 0
-            LabelTileTotal.Text = CStr(0)
+            LabelTileTotal.Text = "0"
             TileTotalCheck(True)
             TilesSelected = 0
             Button1.Text = "Start Game"
@@ -418,9 +406,6 @@ Partial Public Class FrmGame
             End If
             If NetworkGameActive = True Then
                 If Hosting = True Then
-                    tmpMsg_len = 0
-                    tmpMsg_score = ""
-                    tmpMsg_round = ""
                     tmpMsg_score = FormatScores()
                     tmpMsg_len = Len(tmpMsg_score)
                     ' Message 959 holds a three-digit length of the score text, the score text,
